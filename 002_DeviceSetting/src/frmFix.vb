@@ -360,4 +360,11 @@ Public Class frmFix
     End Sub
 
 
+    Private Sub panTitle_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        Me.OffsetPoint = sender.PointToScreen(New Point(e.X - Me.Left, e.Y - Me.Top))
+    End Sub
+
+    Private Sub lblTitle_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        Me.OffsetPoint = sender.PointToScreen(New Point(e.X - Me.Left, e.Y - Me.Top))
+    End Sub
 End Class

@@ -540,4 +540,8 @@ Public Class frmFwUpdate
     Private Delegate Sub ivk_Dev_EvnFwUpdateFLAG(ByVal sender As ClassWebCamPlug, ByVal Mac As String, ByVal UpdateFLAG As ClassWebCamPlug.enumSsuFlag)
     Private Delegate Sub ivk_Dev_EvnCurFwIndex(ByVal sender As ClassWebCamPlug, ByVal Mac As String, ByVal CurFwIndex As Integer)
 
+    Private Sub frmFwUpdate_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        Me.OffsetPoint = sender.PointToScreen(New Point(e.X - Me.Left, e.Y - Me.Top))
+    End Sub
+
 End Class

@@ -584,4 +584,11 @@ Public Class frmSetting
         frmMain.IBroadcast.FnBaudrate(lblDataMAC.Text.Trim, Baudrate, MySocket.EnumFuncCode.Set)
         Me.Close()
     End Sub
+    Private Sub panTitle_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        Me.OffsetPoint = sender.PointToScreen(New Point(e.X - Me.Left, e.Y - Me.Top))
+    End Sub
+
+    Private Sub lblTitle_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        Me.OffsetPoint = sender.PointToScreen(New Point(e.X - Me.Left, e.Y - Me.Top))
+    End Sub
 End Class
