@@ -54,7 +54,7 @@ Public Class StandIn
         Do
             Try
                 Dim b() As Byte = _udp.Receive(ep)
-                If b.Length < 14 OrElse b(0) <> &H23 OrElse b(2) <> 1 Then Continue Do
+                If b.Length < 13 OrElse b(0) <> &H23 OrElse b(2) <> 1 Then Continue Do
                 For Each reply As Byte() In Answer(b)
                     _udp.Send(reply, reply.Length, ep)
                 Next
@@ -152,6 +152,7 @@ Public Class Device
     Public NvdSettings As New Dictionary(Of String, String)
     Public TcpCount As Integer
     Public FirmwareImages As Integer
+    Public EEPromWrites As Integer
 
     Private _tcp As TcpListener, _web As TcpListener
 
@@ -373,6 +374,7 @@ Public Class Device
             Case &H50 ' Get_FwVer
                 SendCmd(s, Cmd(&H51, Encoding.ASCII.GetBytes(FwVer)))
             Case &HB8 ' EEPROM write
+                EEPromWrites += 1
                 SendCmd(s, Cmd(&HA0, b(17), 0))
             Case &HDB ' Cms_Setting of a Monitor
                 If b(17) = 2 Then

@@ -1,0 +1,13 @@
+' Stand-in for the maker's remote client (RemoteCMS\RemoteCMSClient.exe), which is not here: it
+' only prints the "key=value;..." arguments frmConnect starts it with, and appends them to
+' RemoteCMSClient.log beside it.
+Public Module Program
+    Public Sub Main(ByVal args() As String)
+        Dim line As String = String.Join(" ", args)
+        Console.WriteLine("RemoteCMSClient stand-in started with:")
+        For Each field As String In line.Split(";"c)
+            Console.WriteLine("  " & field)
+        Next
+        IO.File.AppendAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "RemoteCMSClient.log"), line & Environment.NewLine)
+    End Sub
+End Module
