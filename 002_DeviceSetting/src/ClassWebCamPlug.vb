@@ -85,12 +85,13 @@ Public Class ClassWebCamPlug
         Try
             _tcp = New TcpClient()
             _tcp.Connect(ip, port)
-            _stream = _tcp.GetStream()
+            Dim s As NetworkStream = _tcp.GetStream()
+            _stream = s
             RaiseEvent SOCK_CONNECT(Me, MacAddress)
             If Not _loginSent Then LoginDevice(DefaultUid, DefaultPwd, enumIsRemote.Local, enum_LoginAudioVideo.DisableAudioVideo)
             Dim b(4095) As Byte
             Do
-                Dim n As Integer = _stream.Read(b, 0, b.Length)
+                Dim n As Integer = s.Read(b, 0, b.Length)
                 If n <= 0 Then Exit Do
                 Dim rx(n - 1) As Byte
                 Array.Copy(b, rx, n)
@@ -103,7 +104,7 @@ Public Class ClassWebCamPlug
                 Loop
             Loop
         Catch ex As Exception
-            Console.WriteLine("ClassWebCamPlug({0}) {1}", MacAddress, ex.Message)
+            If Not _disposed Then Console.WriteLine("ClassWebCamPlug({0}) {1}", MacAddress, ex.Message)
         End Try
         _LoginOK = False
         _stream = Nothing
@@ -155,16 +156,16 @@ Public Class ClassWebCamPlug
     End Sub
 
     ''' <summary>
-    ''' Descriptor, length, remote flag, audio/video flag, then the account as 16 ASCII bytes each.
+    ''' Descriptor, length, remote flag, audio/video flag, then the account as 32 ASCII bytes each.
     ''' </summary>
     Public Sub LoginDevice(ByVal uid As String, ByVal pwd As String, ByVal isRemote As enumIsRemote, ByVal av As enum_LoginAudioVideo)
         _loginSent = True
-        Dim b(38) As Byte
+        Dim b(70) As Byte
         b(0) = enumDesc.TX_Login
         b(5) = isRemote
         b(6) = av
-        Text.Encoding.ASCII.GetBytes(uid, 0, Math.Min(16, uid.Length), b, 7)
-        Text.Encoding.ASCII.GetBytes(pwd, 0, Math.Min(16, pwd.Length), b, 23)
+        Text.Encoding.ASCII.GetBytes(uid, 0, Math.Min(32, uid.Length), b, 7)
+        Text.Encoding.ASCII.GetBytes(pwd, 0, Math.Min(32, pwd.Length), b, 39)
         Send(b)
     End Sub
 

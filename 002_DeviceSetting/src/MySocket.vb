@@ -324,14 +324,14 @@ Namespace Global
             Send(b)
         End Sub
 
-        ''' <summary>The account goes as 16 ASCII bytes each, zero padded.</summary>
+        ''' <summary>The user as 16 ASCII bytes at 13, as Cmd2Txt reads it, then the password as 32.</summary>
         Public Sub SetUidPwd(ByVal mac As String, ByVal uid As String, ByVal pwd As String)
-            Dim b() As Byte = NewPacket(CmdAccount, 45)
+            Dim b() As Byte = NewPacket(CmdAccount, 61)
             Array.Copy(MacToBytes(mac), 0, b, 7, 6)
             Dim bUid() As Byte = Text.Encoding.ASCII.GetBytes(uid)
             Dim bPwd() As Byte = Text.Encoding.ASCII.GetBytes(pwd)
             Array.Copy(bUid, 0, b, 13, Math.Min(16, bUid.Length))
-            Array.Copy(bPwd, 0, b, 29, Math.Min(16, bPwd.Length))
+            Array.Copy(bPwd, 0, b, 29, Math.Min(32, bPwd.Length))
             Send(b)
         End Sub
 

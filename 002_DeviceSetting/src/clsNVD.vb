@@ -327,7 +327,7 @@ Public Class clsNVD
                 Loop
             Loop
         Catch ex As Exception
-            Console.WriteLine("clsNVD({0}) {1}", MacAddress, ex.Message)
+            If Not _closing Then Console.WriteLine("clsNVD({0}) {1}", MacAddress, ex.Message)
         End Try
         _stream = Nothing
         buf.Dispose()
@@ -371,14 +371,14 @@ Public Class clsNVD
         End SyncLock
     End Sub
 
-    ''' <summary>Same login packet as ClassWebCamPlug's: flags, then 16 ASCII bytes each.</summary>
+    ''' <summary>Same login packet as ClassWebCamPlug's: flags, then 32 ASCII bytes each.</summary>
     Public Sub LoginDevice(ByVal uid As String, ByVal pwd As String)
-        Dim b(38) As Byte
+        Dim b(70) As Byte
         b(0) = enumDesc.TX_Login
         b(5) = enumIsRemote.Local
         b(6) = enum_LoginAudioVideo.DisableAudioVideo
-        Text.Encoding.ASCII.GetBytes(uid, 0, Math.Min(16, uid.Length), b, 7)
-        Text.Encoding.ASCII.GetBytes(pwd, 0, Math.Min(16, pwd.Length), b, 23)
+        Text.Encoding.ASCII.GetBytes(uid, 0, Math.Min(32, uid.Length), b, 7)
+        Text.Encoding.ASCII.GetBytes(pwd, 0, Math.Min(32, pwd.Length), b, 39)
         SendPacks(clsTx192Buf.Create192Pack(clsTx192Buf.enumStrmIndex.Ch_0_0, b))
     End Sub
 

@@ -99,7 +99,7 @@ Public Class StandIn
                     res.Add(d.Reply(&H1))
                 Case &H2
                     d.Uid = Encoding.ASCII.GetString(b, 13, 16).TrimEnd(Chr(0))
-                    d.Pwd = Encoding.ASCII.GetString(b, 29, 16).TrimEnd(Chr(0))
+                    d.Pwd = Encoding.ASCII.GetString(b, 29, 32).TrimEnd(Chr(0))
                 Case &HC9
                     If b(7) = 0 Then d.Mask = IpAt(b, 14, False)
                     res.Add(d.Reply(&HC9))
@@ -360,7 +360,7 @@ Public Class Device
         Dim len As Integer = (CInt(b(13)) << 24) Or (CInt(b(14)) << 16) Or (CInt(b(15)) << 8) Or b(16)
         Select Case b(12)
             Case 0 ' TX_Login
-                login = (Encoding.ASCII.GetString(b, 19, 16).TrimEnd(Chr(0)) = Uid AndAlso Encoding.ASCII.GetString(b, 35, 16).TrimEnd(Chr(0)) = Pwd)
+                login = (Encoding.ASCII.GetString(b, 19, 32).TrimEnd(Chr(0)) = Uid AndAlso Encoding.ASCII.GetString(b, 51, 32).TrimEnd(Chr(0)) = Pwd)
                 SendCmd(s, Cmd(&H1, If(login, 1, 0)))
                 Return login
         End Select

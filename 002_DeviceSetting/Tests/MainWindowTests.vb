@@ -1,0 +1,76 @@
+Imports System.Reflection
+Imports System.Text
+Imports DeviceSetting
+
+''' <summary>Language files and column sorting, on files and windows the tests make.</summary>
+<Collection("Devices")>
+Public Class MainWindowTests
+    Private ReadOnly langDir As String = IO.Path.Combine(Application.StartupPath, "Lang")
+
+    <Fact>
+    Public Sub LangMenu_ListsEnglishAndExistingFiles_AppliesCaptions_StoresDefault()
+        IO.Directory.CreateDirectory(langDir)
+        Dim menu As String = IO.Path.Combine(langDir, "LangMenu.txt")
+        IO.File.WriteAllText(menu, "2052,Chinese=zh.lang" & vbCrLf & "1041,Japanese=missing.lang" & vbCrLf & "Default=2052")
+        IO.File.WriteAllText(IO.Path.Combine(langDir, "zh.lang"),
+            "FONTNAME=DejaVu Sans" & vbCrLf & "frmTest->btnGo                 =Go-ZH" & vbCrLf, Encoding.Unicode)
+        Try
+            Dim ml As New clsMultiLang
+            ml.LoadLangMenu()
+            Assert.Equal({"English", "Chinese"}, ml.LangMenu.Select(Function(m) m.DisplayName).ToArray)
+            Assert.Equal(1, ml.CurrentLang)
+            ml.LoadLangFile()
+            Assert.Equal("DejaVu Sans", ml.LangFontName)
+
+            Dim f As New Form With {.Name = "frmTest"}
+            Dim btn As New Button With {.Name = "btnGo", .Text = "Go"}
+            f.Controls.Add(btn)
+            ml.LoadLang(f)
+            Assert.Equal("Go-ZH", btn.Text)
+
+            ml.CurrentLang = 0
+            ml.SaveLangMenu()
+            Assert.Contains("Default=1033", IO.File.ReadAllText(menu))
+            ml.LoadLangMenu()
+            Assert.Equal(0, ml.CurrentLang)
+        Finally
+            IO.Directory.Delete(langDir, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ExportLang_WritesEachFormsCaptions()
+        Dim f As New Form With {.Name = "frmTest", .Text = "Title"}
+        Dim p As New Panel With {.Name = "pnl"}
+        p.Controls.Add(New Label With {.Name = "lblA", .Text = "Caption A"})
+        f.Controls.Add(p)
+        Try
+            Call New clsMultiLang().ExportLangFile(New List(Of Form) From {f})
+            Dim lines() As String = IO.File.ReadAllLines(IO.Path.Combine(langDir, "Lang.txt"), Encoding.Unicode)
+            Assert.Equal("frmTest->lblA" & New String(" "c, 37) & "=Caption A", lines(0))
+            Assert.StartsWith("frmTest->frmTest", lines(1))
+            Assert.EndsWith("=Title", lines(1))
+        Finally
+            IO.Directory.Delete(langDir, True)
+        End Try
+    End Sub
+
+    ''' <summary>A click on frmMain's device list header sorts by that column, flipping each click.</summary>
+    <Fact>
+    Public Sub ColumnClick_SortsAndFlips_NumbersAsNumbers()
+        Dim main As New frmMain
+        Dim lv As ListView = main.lvwDevices
+        Assert.NotEqual(IntPtr.Zero, lv.Handle) ' the list sorts once it has a window, as on screen
+        For Each row In {({"2:VideoServer", "127.0.0.3", "9000"}), ({"1:Monitor", "127.0.0.2", "34002"}), ({"11:UMT100", "127.0.0.6", "800"})}
+            lv.Items.Add(New ListViewItem(row))
+        Next
+        Dim click As MethodInfo = GetType(ListView).GetMethod("OnColumnClick", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Dim order = Function(c As Integer) lv.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(c).Text).ToArray
+
+        click.Invoke(lv, {New ColumnClickEventArgs(2)})
+        Assert.Equal({"800", "9000", "34002"}, order(2))
+        click.Invoke(lv, {New ColumnClickEventArgs(1)})
+        Assert.Equal({"127.0.0.6", "127.0.0.3", "127.0.0.2"}, order(1))
+        main.Dispose()
+    End Sub
+End Class
