@@ -108,6 +108,7 @@ Public Class ClassWebCamPlug
         End Try
         _LoginOK = False
         _stream = Nothing
+        If _tcp IsNot Nothing Then _tcp.Close()
         buf.Dispose()
         If Not _disposed Then RaiseEvent SOCK_CLOSE(Me, MacAddress)
     End Sub

@@ -330,6 +330,7 @@ Public Class clsNVD
             If Not _closing Then Console.WriteLine("clsNVD({0}) {1}", MacAddress, ex.Message)
         End Try
         _stream = Nothing
+        If _tcp IsNot Nothing Then _tcp.Close()
         buf.Dispose()
         If Not _closing Then Raise(Sub() RaiseEvent SOCK_CLOSE(Me))
     End Sub

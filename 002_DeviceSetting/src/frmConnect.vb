@@ -68,6 +68,8 @@ Public Class frmConnect
         Catch ex As Exception
 
         End Try
+        ' Mono closes no disabled form, and this one was disabled while it connected.
+        Me.Enabled = True
         Me.Close()
     End Sub
     Private Sub frmConnect_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown

@@ -273,6 +273,8 @@ Public Class frmFwUpdate
                         row.Cells(enumCoh.IP).Style.BackColor = Color.Yellow
                         row.Cells(enumCoh.FwVer).Style.BackColor = Color.Yellow
                         row.Cells(enumCoh.Pbr).Style.BackColor = Color.Yellow
+                        ' Mono repaints a cell for a new value but not for a new style.
+                        dgvCamList.InvalidateRow(row.Index)
                     End If
                 End If
 
@@ -304,6 +306,8 @@ Public Class frmFwUpdate
                         row.Cells(enumCoh.IP).Style.BackColor = Color.White
                         row.Cells(enumCoh.FwVer).Style.BackColor = Color.White
                         row.Cells(enumCoh.Pbr).Style.BackColor = Color.White
+                        ' Mono repaints a cell for a new value but not for a new style.
+                        dgvCamList.InvalidateRow(row.Index)
                     End If
                 End If
             End If

@@ -289,6 +289,19 @@ Public Class Device
         _web = Listen(80, AddressOf ServeWeb)
     End Sub
 
+    ''' <summary>A rebooting device answers no TCP or web connection for a few seconds.</summary>
+    Public Sub Reboot()
+        If _tcp IsNot Nothing Then _tcp.Stop()
+        If _web IsNot Nothing Then _web.Stop()
+        Dim th As New Thread(Sub()
+                                 Thread.Sleep(8000)
+                                 SyncLock Me
+                                     StartListeners()
+                                 End SyncLock
+                             End Sub) With {.IsBackground = True}
+        th.Start()
+    End Sub
+
     Private Function Listen(ByVal p As Integer, ByVal serve As Action(Of TcpClient)) As TcpListener
         Dim l As TcpListener
         Try
@@ -412,7 +425,8 @@ Public Class Device
                 If ok Then
                     FirmwareImages += 1
                     Thread.Sleep(500)
-                    Return False ' reboots
+                    Reboot()
+                    Return False
                 End If
         End Select
         Return True

@@ -8,6 +8,8 @@ Public Module Program
         For Each field As String In line.Split(";"c)
             Console.WriteLine("  " & field)
         Next
-        IO.File.AppendAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "RemoteCMSClient.log"), line & Environment.NewLine)
+        ' The program starts it by a path with backslashes, so its folder is taken from that path.
+        Dim exe As String = Reflection.Assembly.GetExecutingAssembly().Location.Replace("\"c, "/"c)
+        IO.File.AppendAllText(IO.Path.Combine(IO.Path.GetDirectoryName(exe), "RemoteCMSClient.log"), line & Environment.NewLine)
     End Sub
 End Module
