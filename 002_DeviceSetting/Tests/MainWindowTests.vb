@@ -73,4 +73,40 @@ Public Class MainWindowTests
         Assert.Equal({"127.0.0.6", "127.0.0.3", "127.0.0.2"}, order(1))
         main.Dispose()
     End Sub
+
+    <Fact>
+    Public Sub Logo_BesideTheProgram_IsShownWithItsCopyright()
+        Dim file As String = IO.Path.Combine(Application.StartupPath, "Logo.sys")
+        Using bmp As New Drawing.Bitmap(8, 4)
+            bmp.Save(file, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Try
+            Dim pic As New PictureBox, lbl As New Label
+            basPublic.LoadLogoPnlImage(pic, lbl)
+            Assert.Equal(New Drawing.Size(8, 4), pic.BackgroundImage.Size)
+            Assert.Contains("Fabrikam", lbl.Text)
+        Finally
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    ''' <summary>Export writes frmMain's device and multicast rows through its DevSeting.</summary>
+    <Fact>
+    Public Sub Export_WritesTheRowsOfBothLists()
+        Dim main As New frmMain
+        main.lvwDevices.Items.Add(New ListViewItem({"3:ValvoviaDC603 (0,0)", "127.0.0.4", "34004", "0040A2000004", "127.0.0.4", "127.0.0.254", "30", "YES", "", "", "255.255.0.0", "Valvo-4"}))
+        main.lvwMtcst.Items.Add(New ListViewItem({"0040A2000004", "5000", "No", "239.0.0.4", "5004", "ValvoSap", "15"}))
+        Dim file As String = IO.Path.GetTempFileName()
+        Try
+            main.DevSeting.LastDevFile = file
+            main.DevSeting.SaveFile(main.lvwDevices, main.lvwMtcst)
+            Dim text As String = IO.File.ReadAllText(file)
+            For Each field In {"/TYPE=3", "/MAC=0040A2000004", "/PORT=34004", "/SUBMASK=255.255.0.0", "/NAME=Valvo-4", "/JOINIP=239.0.0.4", "/SAPNAME=ValvoSap", "/FPS=15"}
+                Assert.Contains(field, text)
+            Next
+        Finally
+            IO.File.Delete(file)
+            main.Dispose()
+        End Try
+    End Sub
 End Class

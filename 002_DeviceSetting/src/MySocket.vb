@@ -132,7 +132,6 @@ Namespace Global
             If String.IsNullOrEmpty(addr) Then addr = IPAddress.Broadcast.ToString
             _target = New IPEndPoint(IPAddress.Parse(addr), DevicePort)
             _udp = New UdpClient()
-            _udp.Client.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, True)
             _udp.Client.Bind(New IPEndPoint(IPAddress.Any, HostPort))
             _udp.EnableBroadcast = True
             _rxThread = New Threading.Thread(AddressOf ReceiveLoop)

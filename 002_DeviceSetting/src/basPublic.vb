@@ -46,7 +46,8 @@ Module basPublic
         Dim LogoFile As String = Application.StartupPath & "\Logo.sys"
         If My.Computer.FileSystem.FileExists(LogoFile) Then
             myLogoType = enumLogoType.TxLogo
-            LogoBmp = New Bitmap(LogoFile)
+            ' Read through the managed file API, as Mono's GDI+ takes no backslash path.
+            LogoBmp = New Bitmap(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(LogoFile)))
             obj.BackgroundImage = CType(LogoBmp.Clone, Bitmap)
         End If
         lbl.Text = IIf(myLogoType = enumLogoType.TxLogo, "Copyright(C)Fabrikam Ltd., 1992-2015.", "Copyright(C)Contoso Ltd., 1992-2015.")

@@ -132,7 +132,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private CountSorting As SortOrder
 
-    Public DevSeting As clsDevSeting
+    Public DevSeting As New clsDevSeting
 
     ''' <summary>
     ''' A Point structure, so it starts at (0, 0) and is never Nothing.

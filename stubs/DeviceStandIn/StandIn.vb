@@ -32,7 +32,6 @@ Public Class StandIn
             d.StartListeners()
         Next
         _udp = New UdpClient()
-        _udp.Client.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, True)
         _udp.Client.Bind(New IPEndPoint(IPAddress.Any, DevicePort))
         Dim th As New Thread(AddressOf UdpLoop) With {.IsBackground = True}
         th.Start()
