@@ -57,6 +57,8 @@ Public Class StandIn
                 For Each reply As Byte() In Answer(b)
                     _udp.Send(reply, reply.Length, ep)
                 Next
+            Catch ex As ThreadAbortException
+                Exit Do
             Catch ex As Exception
                 Console.WriteLine("Stand-in UDP: {0}", ex.Message)
             End Try
@@ -280,12 +282,16 @@ Public Class Device
     End Function
 
 #Region "TCP and web"
-    ''' <summary>(Re)binds the TCP and web listeners to the current address and port.</summary>
+    ''' <summary>
+    ''' (Re)binds the TCP and web listeners to the current address and port; an address outside
+    ''' this machine's loopback keeps them on the file's address.
+    ''' </summary>
     Public Sub StartListeners()
         If _tcp IsNot Nothing Then _tcp.Stop()
         If _web IsNot Nothing Then _web.Stop()
-        _tcp = Listen(Port, AddressOf ServeTcp)
-        _web = Listen(80, AddressOf ServeWeb)
+        Dim addr As String = If(IP.StartsWith("127."), IP, FileIP)
+        _tcp = Listen(addr, Port, AddressOf ServeTcp)
+        _web = Listen(addr, 80, AddressOf ServeWeb)
     End Sub
 
     ''' <summary>A rebooting device answers no TCP or web connection for a few seconds.</summary>
@@ -301,14 +307,14 @@ Public Class Device
         th.Start()
     End Sub
 
-    Private Function Listen(ByVal p As Integer, ByVal serve As Action(Of TcpClient)) As TcpListener
+    Private Function Listen(ByVal addr As String, ByVal p As Integer, ByVal serve As Action(Of TcpClient)) As TcpListener
         Dim l As TcpListener
         Try
-            l = New TcpListener(IPAddress.Parse(IP), p)
+            l = New TcpListener(IPAddress.Parse(addr), p)
             l.Server.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, True)
             l.Start()
         Catch ex As Exception
-            Console.WriteLine("Stand-in {0}: cannot listen on {1}:{2} ({3})", Mac, IP, p, ex.Message)
+            Console.WriteLine("Stand-in {0}: cannot listen on {1}:{2} ({3})", Mac, addr, p, ex.Message)
             Return Nothing
         End Try
         Dim th As New Thread(
