@@ -1,13 +1,11 @@
-Imports System.Net.Sockets
-
 ''' <summary>
-''' One TCP connection to a camera device, in the 192-byte TLXP packets of clsTx192Buf. After the
+''' One TCP connection to a camera device, through clsTxLink's 192-byte TLXP packets. After the
 ''' socket connects it logs in by itself with the default account unless a SOCK_CONNECT handler
 ''' did, and a good login brings the firmware version and the camera names. Events come on the
 ''' socket's thread.
 ''' </summary>
 Public Class ClassWebCamPlug
-    Inherits clsTxEnum
+    Inherits clsTxLink
     Implements IDisposable
 
     Enum enumVideoSelect As Byte
@@ -42,16 +40,11 @@ Public Class ClassWebCamPlug
     Public Event EvnFwUpdateFLAG(ByVal sender As ClassWebCamPlug, ByVal Mac As String, ByVal UpdateFLAG As enumSsuFlag)
     Public Event EvnCurFwIndex(ByVal sender As ClassWebCamPlug, ByVal Mac As String, ByVal CurFwIndex As Integer)
 
-    Public MacAddress As String = ""
     Public ChMAX As Integer = 1
 
-    Private _tcp As TcpClient
-    Private _stream As NetworkStream
-    Private _sync As New Object
     Private _loginSent As Boolean
     Private _LoginOK As Boolean
     Private _FwVer As String = ""
-    Private _disposed As Boolean
 
     Public ReadOnly Property LoginOK As Boolean
         Get
@@ -61,7 +54,7 @@ Public Class ClassWebCamPlug
 
     Public ReadOnly Property IsConnected As Boolean
         Get
-            Return _stream IsNot Nothing AndAlso Not _disposed
+            Return _stream IsNot Nothing AndAlso Not _closing
         End Get
     End Property
 
@@ -75,51 +68,21 @@ Public Class ClassWebCamPlug
     ''' Connects on a thread of its own; a failed connect raises SOCK_CLOSE.
     ''' </summary>
     Public Sub Connect(ByVal ip As String, ByVal port As Integer, ByVal video As enumVideoSelect)
-        Dim th As New Threading.Thread(Sub() Run(ip, port))
-        th.IsBackground = True
-        th.Start()
+        StartLink(ip, port)
     End Sub
 
-    Private Sub Run(ByVal ip As String, ByVal port As Integer)
-        Dim buf As New clsTx192Buf
-        Try
-            _tcp = New TcpClient()
-            _tcp.Connect(ip, port)
-            Dim s As NetworkStream = _tcp.GetStream()
-            _stream = s
-            RaiseEvent SOCK_CONNECT(Me, MacAddress)
-            If Not _loginSent Then LoginDevice(DefaultUid, DefaultPwd, enumIsRemote.Local, enum_LoginAudioVideo.DisableAudioVideo)
-            Dim b(4095) As Byte
-            Do
-                Dim n As Integer = s.Read(b, 0, b.Length)
-                If n <= 0 Then Exit Do
-                Dim rx(n - 1) As Byte
-                Array.Copy(b, rx, n)
-                buf.Write(rx)
-                Dim lose As Boolean = False
-                Dim cmd() As Byte = buf.GetCmd(lose)
-                Do While cmd IsNot Nothing
-                    OnCommand(cmd)
-                    cmd = buf.GetCmd(lose)
-                Loop
-            Loop
-        Catch ex As Exception
-            If Not _disposed Then Console.WriteLine("ClassWebCamPlug({0}) {1}", MacAddress, ex.Message)
-        End Try
+    Protected Overrides Sub OnConnected()
+        RaiseEvent SOCK_CONNECT(Me, MacAddress)
+        If Not _loginSent Then LoginDevice(DefaultUid, DefaultPwd, enumIsRemote.Local, enum_LoginAudioVideo.DisableAudioVideo)
+    End Sub
+
+    Protected Overrides Sub OnClosed()
         _LoginOK = False
-        _stream = Nothing
-        If _tcp IsNot Nothing Then _tcp.Close()
-        buf.Dispose()
-        If Not _disposed Then RaiseEvent SOCK_CLOSE(Me, MacAddress)
+        If Not _closing Then RaiseEvent SOCK_CLOSE(Me, MacAddress)
     End Sub
 
-    ''' <summary>
-    ''' A whole command: the packet header, then the descriptor at 12, its length at 13-16 and the
-    ''' data from 17.
-    ''' </summary>
-    Private Sub OnCommand(ByVal cmd() As Byte)
-        Dim len As Integer = (CInt(cmd(13)) << 24) Or (CInt(cmd(14)) << 16) Or (CInt(cmd(15)) << 8) Or cmd(16)
-        Dim dataLen As Integer = Math.Max(0, Math.Min(len, cmd.Length - 12) - 5)
+    Protected Overrides Sub OnCommand(ByVal cmd() As Byte)
+        Dim dataLen As Integer = DataLength(cmd)
         Select Case cmd(12)
             Case enumDesc.Response_Login
                 _LoginOK = (cmd(17) = 1)
@@ -138,36 +101,9 @@ Public Class ClassWebCamPlug
         End Select
     End Sub
 
-    Private Sub Send(ByVal bData() As Byte)
-        SendPacks(clsTx192Buf.Create192Pack(clsTx192Buf.enumStrmIndex.Ch_0_0, bData))
-    End Sub
-
-    Private Sub SendPacks(ByVal packs As List(Of Byte()))
-        SyncLock _sync
-            Dim s As NetworkStream = _stream
-            If s Is Nothing Then Exit Sub
-            Try
-                For Each p As Byte() In packs
-                    s.Write(p, 0, p.Length)
-                Next
-            Catch ex As Exception
-                Console.WriteLine("ClassWebCamPlug({0}) {1}", MacAddress, ex.Message)
-            End Try
-        End SyncLock
-    End Sub
-
-    ''' <summary>
-    ''' Descriptor, length, remote flag, audio/video flag, then the account as 32 ASCII bytes each.
-    ''' </summary>
     Public Sub LoginDevice(ByVal uid As String, ByVal pwd As String, ByVal isRemote As enumIsRemote, ByVal av As enum_LoginAudioVideo)
         _loginSent = True
-        Dim b(70) As Byte
-        b(0) = enumDesc.TX_Login
-        b(5) = isRemote
-        b(6) = av
-        Text.Encoding.ASCII.GetBytes(uid, 0, Math.Min(32, uid.Length), b, 7)
-        Text.Encoding.ASCII.GetBytes(pwd, 0, Math.Min(32, pwd.Length), b, 39)
-        Send(b)
+        SendLogin(uid, pwd, isRemote, av)
     End Sub
 
     ''' <summary>Asks for the name of every channel; each answer raises CameraNameAck.</summary>
@@ -190,17 +126,7 @@ Public Class ClassWebCamPlug
     ''' Sends CurFw.lstFwVer on a thread of its own, raising EvnCurFwIndex with the count sent.
     ''' </summary>
     Public Sub FwUpdate()
-        Dim packs As New List(Of Byte())(CurFw.lstFwVer)
-        Dim th As New Threading.Thread(
-            Sub()
-                For i As Integer = 0 To packs.Count - 1
-                    If _stream Is Nothing Then Exit For
-                    SendPacks(New List(Of Byte()) From {packs(i)})
-                    RaiseEvent EvnCurFwIndex(Me, MacAddress, i + 1)
-                Next
-            End Sub)
-        th.IsBackground = True
-        th.Start()
+        SendInBackground(CurFw.lstFwVer, Sub(n) RaiseEvent EvnCurFwIndex(Me, MacAddress, n))
     End Sub
 
     Public Sub SetEE(ByVal kind As enumEEProm, ByVal data() As Byte)
@@ -212,10 +138,6 @@ Public Class ClassWebCamPlug
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        _disposed = True
-        SyncLock _sync
-            If _tcp IsNot Nothing Then _tcp.Close()
-            _stream = Nothing
-        End SyncLock
+        CloseLink()
     End Sub
 End Class

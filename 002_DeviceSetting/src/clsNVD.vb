@@ -1,13 +1,11 @@
-Imports System.Net.Sockets
-
 ''' <summary>
-''' One TCP connection to a Monitor (NVD), in the 192-byte TLXP packets of clsTx192Buf. A good
+''' One TCP connection to a Monitor (NVD), through clsTxLink's 192-byte TLXP packets. A good
 ''' login reads the settings before LOGIN_STATE(True) is raised; each setter sends its change.
 ''' Settings travel under Cms_Setting as "Key=Value" lines. Events are raised through
 ''' SynchronizingObject when one is set.
 ''' </summary>
 Public Class clsNVD
-    Inherits clsTxEnum
+    Inherits clsTxLink
     Implements IDisposable
 
     Public Enum enumVideoType As Byte
@@ -59,7 +57,6 @@ Public Class clsNVD
     Public Shared FW192Buffer As New List(Of Byte())
 
     Public SynchronizingObject As System.ComponentModel.ISynchronizeInvoke
-    Public MacAddress As String = ""
     Public RemoteIP As String = ""
     Public RemotePORT As Integer
     Public SSU_FLAG As enumRC_SSU_Status_Flag = -1
@@ -67,10 +64,6 @@ Public Class clsNVD
 
     Private _uid As String = ""
     Private _pwd As String = ""
-    Private _tcp As TcpClient
-    Private _stream As NetworkStream
-    Private _sync As New Object
-    Private _closing As Boolean
     Private _loggedIn As Boolean
 
     Private _DeviceName As String = ""
@@ -281,7 +274,7 @@ Public Class clsNVD
         b(0) = enumDesc.Cms_Setting
         b(5) = op
         Array.Copy(body, 0, b, 6, body.Length)
-        SendPacks(clsTx192Buf.Create192Pack(clsTx192Buf.enumStrmIndex.Ch_0_0, b))
+        Send(b)
     End Sub
 #End Region
 
@@ -298,46 +291,19 @@ Public Class clsNVD
     ''' <summary>Connects to RemoteIP:RemotePORT on a thread of its own.</summary>
     Public Sub Connect()
         _closing = False
-        Dim th As New Threading.Thread(AddressOf Run)
-        th.IsBackground = True
-        th.Start()
+        StartLink(RemoteIP, RemotePORT)
     End Sub
 
-    Private Sub Run()
-        Dim buf As New clsTx192Buf
-        Try
-            _tcp = New TcpClient()
-            _tcp.Connect(RemoteIP, RemotePORT)
-            _stream = _tcp.GetStream()
-            Raise(Sub() RaiseEvent SOCK_CONNECT(Me))
-            Dim b(4095) As Byte
-            Do
-                Dim s As NetworkStream = _stream
-                If s Is Nothing Then Exit Do
-                Dim n As Integer = s.Read(b, 0, b.Length)
-                If n <= 0 Then Exit Do
-                Dim rx(n - 1) As Byte
-                Array.Copy(b, rx, n)
-                buf.Write(rx)
-                Dim lose As Boolean = False
-                Dim cmd() As Byte = buf.GetCmd(lose)
-                Do While cmd IsNot Nothing
-                    OnCommand(cmd)
-                    cmd = buf.GetCmd(lose)
-                Loop
-            Loop
-        Catch ex As Exception
-            If Not _closing Then Console.WriteLine("clsNVD({0}) {1}", MacAddress, ex.Message)
-        End Try
-        _stream = Nothing
-        If _tcp IsNot Nothing Then _tcp.Close()
-        buf.Dispose()
+    Protected Overrides Sub OnConnected()
+        Raise(Sub() RaiseEvent SOCK_CONNECT(Me))
+    End Sub
+
+    Protected Overrides Sub OnClosed()
         If Not _closing Then Raise(Sub() RaiseEvent SOCK_CLOSE(Me))
     End Sub
 
-    Private Sub OnCommand(ByVal cmd() As Byte)
-        Dim len As Integer = (CInt(cmd(13)) << 24) Or (CInt(cmd(14)) << 16) Or (CInt(cmd(15)) << 8) Or cmd(16)
-        Dim dataLen As Integer = Math.Max(0, Math.Min(len, cmd.Length - 12) - 5)
+    Protected Overrides Sub OnCommand(ByVal cmd() As Byte)
+        Dim dataLen As Integer = DataLength(cmd)
         Select Case cmd(12)
             Case enumDesc.Response_Login
                 If cmd(17) = 1 Then
@@ -358,37 +324,12 @@ Public Class clsNVD
         End Select
     End Sub
 
-    Private Sub SendPacks(ByVal packs As List(Of Byte()))
-        SyncLock _sync
-            Dim s As NetworkStream = _stream
-            If s Is Nothing Then Exit Sub
-            Try
-                For Each p As Byte() In packs
-                    s.Write(p, 0, p.Length)
-                Next
-            Catch ex As Exception
-                Console.WriteLine("clsNVD({0}) {1}", MacAddress, ex.Message)
-            End Try
-        End SyncLock
-    End Sub
-
-    ''' <summary>Same login packet as ClassWebCamPlug's: flags, then 32 ASCII bytes each.</summary>
     Public Sub LoginDevice(ByVal uid As String, ByVal pwd As String)
-        Dim b(70) As Byte
-        b(0) = enumDesc.TX_Login
-        b(5) = enumIsRemote.Local
-        b(6) = enum_LoginAudioVideo.DisableAudioVideo
-        Text.Encoding.ASCII.GetBytes(uid, 0, Math.Min(32, uid.Length), b, 7)
-        Text.Encoding.ASCII.GetBytes(pwd, 0, Math.Min(32, pwd.Length), b, 39)
-        SendPacks(clsTx192Buf.Create192Pack(clsTx192Buf.enumStrmIndex.Ch_0_0, b))
+        SendLogin(uid, pwd, enumIsRemote.Local, enum_LoginAudioVideo.DisableAudioVideo)
     End Sub
 
     Public Sub DisConnect()
-        _closing = True
-        SyncLock _sync
-            If _tcp IsNot Nothing Then _tcp.Close()
-            _stream = Nothing
-        End SyncLock
+        CloseLink()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -405,19 +346,10 @@ Public Class clsNVD
     ''' Sends FW192Buffer on a thread of its own, raising FWUploadProgress from 0 to 100.
     ''' </summary>
     Public Sub UpdateFW()
-        Dim packs As New List(Of Byte())(FW192Buffer)
-        Dim th As New Threading.Thread(
-            Sub()
-                Raise(Sub() RaiseEvent FWUploadProgress(CByte(MySocket.enumTypeID.Monitor), 0, MacAddress))
-                For i As Integer = 0 To packs.Count - 1
-                    If _stream Is Nothing Then Exit For
-                    SendPacks(New List(Of Byte()) From {packs(i)})
-                    Dim ratio As Integer = (i + 1) * 100 \ packs.Count
-                    Raise(Sub() RaiseEvent FWUploadProgress(CByte(MySocket.enumTypeID.Monitor), ratio, MacAddress))
-                Next
-            End Sub)
-        th.IsBackground = True
-        th.Start()
+        Dim dt As Byte = MySocket.enumTypeID.Monitor
+        Dim count As Integer = FW192Buffer.Count
+        Raise(Sub() RaiseEvent FWUploadProgress(dt, 0, MacAddress))
+        SendInBackground(FW192Buffer, Sub(n) Raise(Sub() RaiseEvent FWUploadProgress(dt, n * 100 \ count, MacAddress)))
     End Sub
 #End Region
 End Class
