@@ -36,4 +36,20 @@ Public Class CgiTests
         Assert.Equal("127.0.0.6", d.StaticIP)
         Assert.Equal(30, d.DhcpTimeOut)
     End Sub
+
+    ''' <summary>The dialog's address boxes take a cleared new address and pasted text.</summary>
+    <Fact>
+    Public Sub CgiDialog_ClearedAddressOrPastedText_StaysUsable()
+        Dim raise = Sub(c As Control, name As String, e As EventArgs) GetType(Control).GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {e})
+        Using dlg As New frmCGI_SetIP
+            dlg.txtGateWay.IPAddr = "127.0.0.1"
+            dlg.txtNewIP.IPAddr = ""
+            raise(dlg.txtNewIP, "OnValidated", EventArgs.Empty)
+            Assert.Equal("127.0.0.1", dlg.txtGateWay.IPAddr)
+
+            dlg.txtNewIP.txtBox0.Text = "7x"
+            raise(dlg.txtNewIP.txtBox0, "OnValidating", New ComponentModel.CancelEventArgs)
+            Assert.Equal("7.0.0.0", dlg.txtNewIP.IPAddr)
+        End Using
+    End Sub
 End Class

@@ -33,6 +33,26 @@ Public Class CmsTests
             Assert.Equal(0, cms.Available)
         End Using
     End Sub
+
+    ''' <summary>Answering No to the close question keeps the window and its CMS relay.</summary>
+    <Fact>
+    Public Sub CloseAnsweredNo_KeepsRelaying()
+        Const flags As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Using cms As New UdpClient(New IPEndPoint(IPAddress.Loopback, clsCmsUdpMgr.CmsPort)), answer = DeviceFixture.AnswerBoxes(DialogResult.No, New List(Of String))
+            cms.Client.ReceiveTimeout = 3000
+            Dim main As New frmMain With {.IBroadcast = fx.Sock}
+            Dim mgr As New clsCmsUdpMgr
+            mgr.ModifyCmsIP(New List(Of String) From {"127.0.0.1"})
+            GetType(frmMain).GetField("_CmsUdpMgr", flags).SetValue(main, mgr)
+            Dim e As New FormClosingEventArgs(CloseReason.UserClosing, False)
+            GetType(Form).GetMethod("OnFormClosing", flags).Invoke(main, {e})
+            Assert.True(e.Cancel)
+            mgr.Relay({&H23})
+            Assert.Equal(&H23, CInt(cms.Receive(New IPEndPoint(IPAddress.Any, 0))(0)))
+            main.Dispose()
+            mgr.Dispose()
+        End Using
+    End Sub
 End Class
 
 Public Class ConfigTests

@@ -33,6 +33,23 @@ Public Class DeviceFixture
         Return cond()
     End Function
 
+    ''' <summary>
+    ''' Answers each message box that this thread shows with the given result and keeps its text,
+    ''' until the returned timer is disposed.
+    ''' </summary>
+    Public Shared Function AnswerBoxes(ByVal answer As DialogResult, ByVal texts As List(Of String)) As System.Windows.Forms.Timer
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.GetType.Name = "MessageBoxForm").ToArray
+                    texts.Add(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f))
+                    f.DialogResult = answer
+                Next
+            End Sub
+        t.Start()
+        Return t
+    End Function
+
     Public Shared Function Dev(ByVal mac As String) As MySocket.clsNewDevice
         SyncLock MySocket.dicCurDevice
             Return If(MySocket.dicCurDevice.ContainsKey(mac), MySocket.dicCurDevice(mac), Nothing)

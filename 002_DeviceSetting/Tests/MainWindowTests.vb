@@ -109,4 +109,39 @@ Public Class MainWindowTests
             main.Dispose()
         End Try
     End Sub
+
+    ''' <summary>
+    ''' An imported file edited in frmDevImport is saved when the window closes; Export from
+    ''' frmMain's lists then keeps the imported account, with a stream row whose port is empty.
+    ''' </summary>
+    <Fact>
+    Public Sub Import_EditedRowsAreSaved_ExportKeepsTheAccount()
+        Dim main As frmMain = Global.DeviceSetting.My.MyProject.Forms.frmMain
+        Dim file As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(file, "/TYPE=2 /MAC=0040A2000003 /IP=127.0.0.3 /PORT=34003 /UID=cam3 /PWD=secret3" & vbCrLf)
+        Try
+            main.DevSeting.LastDevFile = file
+            GetType(clsDevSeting).GetMethod("LoadDevTxtFile", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main.DevSeting, {file})
+            Dim imp As New frmDevImport
+            imp.Show()
+            imp.btnEdit.PerformClick()
+            imp.txtPort.Text = "34033"
+            imp.btnSave.PerformClick()
+            imp.Close()
+            For Each field In {"/PORT=34033", "/UID=cam3", "/PWD=secret3"}
+                Assert.Contains(field, IO.File.ReadAllText(file))
+            Next
+
+            main.lvwDevices.Items.Add(New ListViewItem({"2:VideoServer (0,0)", "127.0.0.3", "34003", "0040A2000003", "127.0.0.3", "127.0.0.254", "30", "", "", "", "255.255.255.0", "Server-3"}))
+            main.lvwMtcst.Items.Add(New ListViewItem({"0040A2000003", "", "No", "239.0.0.3", "5003", "ServerSap", "30"}))
+            main.DevSeting.SaveFile(main.lvwDevices, main.lvwMtcst)
+            For Each field In {"/PORT=34003", "/UID=cam3", "/PWD=secret3", "/NAME=Server-3"}
+                Assert.Contains(field, IO.File.ReadAllText(file))
+            Next
+        Finally
+            main.lvwDevices.Items.Clear()
+            main.lvwMtcst.Items.Clear()
+            IO.File.Delete(file)
+        End Try
+    End Sub
 End Class

@@ -96,4 +96,55 @@ Public Class NvdTests
         End Using
         Assert.Equal(1, StandIn.Find(M2).FirmwareImages)
     End Sub
+
+    ''' <summary>
+    ''' frmNVD after a login: a port above 65535 is asked for again before any setting is sent, and
+    ''' an image whose last chunk is longer than half a packet still goes out in 192-byte packets.
+    ''' </summary>
+    <Fact>
+    Public Sub SettingsWindow_RefusesABadPort_SendsFirmwareIn192BytePackets()
+        Dim img As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllBytes(img, Enumerable.Repeat(CByte(7), 994).Concat(Text.Encoding.ASCII.GetBytes("TXLPFW")).ToArray)
+        Dim texts As New List(Of String)
+        Try
+            Using nvd = Login("1234"), answer = AnswerBoxes(DialogResult.Yes, texts)
+                Assert.True(WaitFor(Function() events.Contains("login True")))
+                Dim f As New frmNVD
+                f.Show(Nothing, nvd)
+                f.Controls.Find("txtDeviceName", True)(0).Text = "Gate" : f.txtIP.Text = "127.0.0.3" : f.txtPort.Text = "70000"
+                f.txtUID.Text = "admin" : f.txtPWD.Text = "pw" : f.txtConfirm.Text = "pw"
+                f.btnSave.PerformClick()
+                Assert.Equal({f.lblMsg3.Text}, texts.ToArray)
+
+                f.txtFW.Text = img
+                f.btnUpdate.PerformClick()
+                Assert.True(clsNVD.FW192Buffer.All(Function(p) p.Length = 192))
+                ' Progress reaches the window on its own thread, so this one keeps pumping.
+                Assert.True(WaitFor(Function()
+                                        Application.DoEvents()
+                                        Return texts.Contains(f.lblMsg12.Text)
+                                    End Function, 20000))
+            End Using
+            Assert.Equal("Monitor-2", StandIn.Find(M2).Names(0))
+        Finally
+            IO.File.Delete(img)
+        End Try
+    End Sub
+
+    ''' <summary>Connect for a type other than a Monitor starts the remote client with the account.</summary>
+    <Fact>
+    Public Sub Connect_OtherTypes_StartTheRemoteClientWithTheAccountAsOneArgument()
+        Dim dir As String = IO.Path.Combine(Application.StartupPath, "RemoteCMS")
+        IO.Directory.CreateDirectory(dir)
+        IO.File.Copy(IO.Path.Combine(Application.StartupPath, "RemoteCMSClient.exe"), IO.Path.Combine(dir, "RemoteCMSClient.exe"), True)
+        Dim log As String = IO.Path.Combine(dir, "RemoteCMSClient.log")
+        IO.File.Delete(log)
+        Dim f As New frmConnect
+        f.ShowDialog(Nothing, MySocket.enumTypeID.VideoServer, S3, "127.0.0.3", 34003)
+        f.txtUID.Text = "my ""user"""
+        f.txtPWD.Text = "p w\"
+        f.btnConnect.PerformClick()
+        Assert.True(WaitFor(Function() IO.File.Exists(log) AndAlso IO.File.ReadAllText(log).Contains("logo="), 10000))
+        Assert.Equal({"ip=127.0.0.3;port=34003;username=my ""user"";password=p w\;logo=" & basPublic.myLogoType.ToString}, IO.File.ReadAllLines(log))
+    End Sub
 End Class

@@ -103,9 +103,23 @@ Public Class WebCamPlugTests
         End Using
     End Sub
 
+    ''' <summary>Packets still buffered when the next chunk arrives are read in order.</summary>
+    <Fact>
+    Public Sub Tx192Buf_PacketsLeftInTheBuffer_SurviveTheNextChunk()
+        Dim pack = Function(desc As Byte) clsTx192Buf.Create192Pack(clsTx192Buf.enumStrmIndex.Ch_0_0, {desc, 0, 0, 0, 0, 1})(0)
+        Using buf As New clsTx192Buf
+            buf.Write(pack(&H51).Concat(pack(&H52)).ToArray)
+            Assert.Equal(&H51, CInt(buf.GetCmd(False)(12)))
+            buf.Write(pack(&H53))
+            Assert.Equal(&H52, CInt(buf.GetCmd(False)(12)))
+            Assert.Equal(&H53, CInt(buf.GetCmd(False)(12)))
+        End Using
+    End Sub
+
     ''' <summary>
     ''' Import and Write, and Ctrl+F12's name-to-MAC: clsSetNameMgr names the device over TCP, then
     ''' sets its address by UDP through frmMain.IBroadcast, on a window's thread as in the program.
+    ''' That thread may register another device while a device's thread is finishing.
     ''' </summary>
     <Fact>
     Public Sub SetNameMgr_NamesOverTcp_ThenSetsTheAddressByUdp()
@@ -124,12 +138,17 @@ Public Class WebCamPlugTests
                         Dim mgr As New clsSetNameMgr
                         mgr.AddSetName(S3, MySocket.enumTypeID.VideoServer, "127.0.0.3", 34003, 1, "Imported", item, True, lv)
                         mgr.AddSetName(H5, MySocket.enumTypeID.HC_FOR_HC70, "127.0.0.5", 34005, 2, "", Nothing, False, Nothing)
+                        mgr.pbr = New ProgressBar With {.Maximum = 10}
+                        form.Controls.Add(mgr.pbr)
                         mgr.START()
+                        Thread.Sleep(1500)
+                        mgr.AddSetName(U6, MySocket.enumTypeID.UMT100, "127.0.0.6", 34006, 1, "", Nothing, False, Nothing)
                         ready.Set()
                     End Sub
                 Application.Run(form)
             End Sub)
         ui.SetApartmentState(ApartmentState.STA)
+        ui.IsBackground = True
         ui.Start()
         Try
             Assert.True(ready.WaitOne(10000))
@@ -138,7 +157,7 @@ Public Class WebCamPlugTests
             Dim h As Device = StandIn.Find(H5)
             Assert.True(WaitFor(Function() h.Names(0) = "0040A2000005" AndAlso h.Names(1) = "0140A2000005"))
         Finally
-            form.Invoke(Sub() form.Close())
+            form.BeginInvoke(Sub() form.Close())
             ui.Join(5000)
         End Try
     End Sub

@@ -30,8 +30,9 @@ Public Class ClassWebCamPlug
     ''' <summary>Descriptor of an EEPROM table write; the device answers Response_Setting.</summary>
     Public Const Desc_SetEEProm As Byte = &HB8
 
-    Public Const DefaultUid As String = "admin"
-    Public Const DefaultPwd As String = "DEVICE_PASSWORD_PLACEHOLDER"
+    ''' <summary>The camera account, from the DeviceUid and DevicePwd settings.</summary>
+    Public Shared ReadOnly DefaultUid As String = System.Configuration.ConfigurationManager.AppSettings("DeviceUid")
+    Public Shared ReadOnly DefaultPwd As String = System.Configuration.ConfigurationManager.AppSettings("DevicePwd")
 
     Public Event LOGIN_STATE(ByVal sender As ClassWebCamPlug, ByVal MacAddr As String, ByVal LoginOk As Boolean)
     Public Event CameraNameAck(ByVal sender As ClassWebCamPlug, ByVal CameraName As String, ByVal chNo As Byte)

@@ -133,8 +133,10 @@ Public Class IPTextBox
         If txt.Text <> "" Then
 
             ' Typed input is limited to digits with MaxLength 3, so typed text converts to at most
-            ' 999 here.
-            Dim data As Integer = CInt(txt.Text)
+            ' 999 here. Pasted text skips the key filter, so of text that is no number only the
+            ' number Val reads at its start is kept.
+            Dim data As Double = Val(txt.Text)
+            If Not IsNumeric(txt.Text) Then txt.Text = CStr(data)
             If data > 255 Then
 
                 txt.Text = "255"

@@ -27,9 +27,14 @@ Public Class clsDevSeting
     Public LastDevFile As String = ""
     ''' <summary>
     ''' The first column of lvw holds "type:text", and only the number before the colon is kept.
-    ''' A row that fails any conversion is skipped without notice.
+    ''' A row that fails any conversion is skipped without notice. frmDevImport's list holds the
+    ''' columns in its own order, with the account; frmMain's holds no account, so a device keeps
+    ''' the one it was loaded with.
     ''' </summary>
     Private Sub MakeDicList(ByVal lvw As ListView, lvwMt As ListView)
+        Dim loaded As New Dictionary(Of String, stDevicr)(dicDevList)
+        ' Columns of the MAC, port, IP, gateway, timeout, mask and name.
+        Dim c() As Integer = If(TypeOf lvw.FindForm Is frmDevImport, {1, 2, 3, 4, 5, 8, 9}, {3, 2, 4, 5, 6, 10, 11})
 
         dicDevList.Clear()
         For ii = 0 To lvw.Items.Count - 1
@@ -37,14 +42,16 @@ Public Class clsDevSeting
                 Dim dev As New stDevicr
                 With dev
                     .Type = CByte(Split(lvw.Items(ii).SubItems(0).Text.Trim, ":")(0))
-                    .MAC = lvw.Items(ii).SubItems(3).Text.Trim
-                    .Port = lvw.Items(ii).SubItems(2).Text
-                    .StaticIP = lvw.Items(ii).SubItems(4).Text.Trim
-                    .Gateway = lvw.Items(ii).SubItems(5).Text.Trim
+                    .MAC = lvw.Items(ii).SubItems(c(0)).Text.Trim
+                    .Port = lvw.Items(ii).SubItems(c(1)).Text
+                    .StaticIP = lvw.Items(ii).SubItems(c(2)).Text.Trim
+                    .Gateway = lvw.Items(ii).SubItems(c(3)).Text.Trim
 
-                    .DhcpTimeOut = lvw.Items(ii).SubItems(6).Text
-                    .SubMask = lvw.Items(ii).SubItems(10).Text.Trim
-                    .devName = lvw.Items(ii).SubItems(11).Text.Trim
+                    .DhcpTimeOut = lvw.Items(ii).SubItems(c(4)).Text
+                    .SubMask = lvw.Items(ii).SubItems(c(5)).Text.Trim
+                    .devName = lvw.Items(ii).SubItems(c(6)).Text.Trim
+                    If loaded.ContainsKey(.MAC) Then .UID = loaded(.MAC).UID : .PWD = loaded(.MAC).PWD
+                    If c(0) = 1 Then .UID = lvw.Items(ii).SubItems(6).Text.Trim : .PWD = lvw.Items(ii).SubItems(7).Text.Trim
 
                 End With
                 If Not dicDevList.ContainsKey(dev.MAC) Then
@@ -58,19 +65,24 @@ Public Class clsDevSeting
         Next
         Dim mac As String
         ' Rows of lvwMt only add stream settings to devices already read from lvw. A MAC that
-        ' isn't in the dictionary is ignored.
+        ' isn't in the dictionary is ignored. A cell that fails its conversion leaves it and the
+        ' later cells of that row at their defaults.
         For ii = 0 To lvwMt.Items.Count - 1
             mac = lvwMt.Items(ii).SubItems(0).Text
             If dicDevList.ContainsKey(mac) Then
                 ' This works in place because stDevicr is a reference type.
-                With dicDevList(mac)
-                    .UniPort = CType(lvwMt.Items(ii).SubItems(1).Text, UInt16)
-                    .Enable = lvwMt.Items(ii).SubItems(2).Text
-                    .JoinIP = lvwMt.Items(ii).SubItems(3).Text
-                    .VdoPort = CType(lvwMt.Items(ii).SubItems(4).Text, UInt16)
-                    .SapName = lvwMt.Items(ii).SubItems(5).Text
-                    .FPS = lvwMt.Items(ii).SubItems(6).Text
-                End With
+                Try
+                    With dicDevList(mac)
+                        .UniPort = CType(lvwMt.Items(ii).SubItems(1).Text, UInt16)
+                        .Enable = lvwMt.Items(ii).SubItems(2).Text
+                        .JoinIP = lvwMt.Items(ii).SubItems(3).Text
+                        .VdoPort = CType(lvwMt.Items(ii).SubItems(4).Text, UInt16)
+                        .SapName = lvwMt.Items(ii).SubItems(5).Text
+                        .FPS = lvwMt.Items(ii).SubItems(6).Text
+                    End With
+                Catch ex As Exception
+
+                End Try
             End If
         Next
 
@@ -125,7 +137,7 @@ Public Class clsDevSeting
                                 .Type = CType(Val(d(1)), MySocket.enumTypeID)
                             Case "MAC"
                                 ' Removing spaces and tabs strips the column padding written
-                                ' on save. It also removes spaces inside names.
+                                ' on save. Names are only trimmed, keeping their inner spaces.
                                 .MAC = Replace(Replace(d(1), " ", ""), vbTab, "")
                             Case "IP"
                                 .StaticIP = Replace(Replace(d(1), " ", ""), vbTab, "")
@@ -142,7 +154,7 @@ Public Class clsDevSeting
                             Case "SUBMASK"
                                 .SubMask = Replace(Replace(d(1), " ", ""), vbTab, "")
                             Case "NAME"
-                                .devName = Replace(Replace(d(1), " ", ""), vbTab, "")
+                                .devName = d(1).Trim
                             Case "UNIPORT"
                                 .UniPort = Replace(Replace(d(1), " ", ""), vbTab, "")
                             Case "ENABLE"
@@ -152,7 +164,7 @@ Public Class clsDevSeting
                             Case "VDOPORT"
                                 .VdoPort = Replace(Replace(d(1), " ", ""), vbTab, "")
                             Case "SAPNAME"
-                                .SapName = Replace(Replace(d(1), " ", ""), vbTab, "")
+                                .SapName = d(1).Trim
                             Case "FPS"
                                 .FPS = Replace(Replace(d(1), " ", ""), vbTab, "")
                         End Select

@@ -134,15 +134,16 @@ Public Class clsMultiLang
                                     ReDim Preserve LangControlName(tFileIndex)
                                     ReDim Preserve LangControlText(tFileIndex)
                                     ' The key is trimmed to drop the template's padding before
-                                    ' "=". The caption is kept untrimmed.
+                                    ' "=". The caption is all after the first "=", untrimmed.
                                     LangControlName(tFileIndex) = Trim(Split(tStr(i), "=")(0))
-                                    LangControlText(tFileIndex) = Split(tStr(i), "=")(1)
+                                    LangControlText(tFileIndex) = Mid(tStr(i), InStr(tStr(i), "=") + 1)
                                     tFileIndex = tFileIndex + 1
                             End Select
                         End If
                     End If
                 Next
             End If
+            Return True
         End If
     End Function
     ''' <summary>

@@ -59,8 +59,9 @@ Public Class clsSetNameMgr
     Private Delegate Sub ivk_UPDATE_PBR()
     Private Sub UPDATE_PBR()
         If pbr.InvokeRequired = True Then
-            ' Invoke is synchronous, so the caller waits while still holding _syncSetName.
-            pbr.Invoke(New ivk_UPDATE_PBR(AddressOf UPDATE_PBR))
+            ' The caller holds _syncSetName, which the UI thread may be waiting for, so this only
+            ' queues the update and returns.
+            pbr.BeginInvoke(New ivk_UPDATE_PBR(AddressOf UPDATE_PBR))
             Exit Sub
         End If
         ' Example: with Maximum 5 and Value 4, val becomes 5, which is not below Maximum, so the
@@ -80,7 +81,8 @@ Public Class clsSetNameMgr
     Private Delegate Sub ivk_UDPSetIP(ReflvwDevices As ListView, Item As ListViewItem, SetIpLock As Boolean)
     Private Sub UDPSetIP(ReflvwDevices As ListView, Item As ListViewItem, SetIpLock As Boolean)
         If ReflvwDevices.InvokeRequired = True Then
-            ReflvwDevices.Invoke(New ivk_UDPSetIP(AddressOf UDPSetIP), ReflvwDevices, Item, SetIpLock)
+            ' Queued, not waited for, as in UPDATE_PBR.
+            ReflvwDevices.BeginInvoke(New ivk_UDPSetIP(AddressOf UDPSetIP), ReflvwDevices, Item, SetIpLock)
             Exit Sub
         End If
 
@@ -175,7 +177,9 @@ Public Class clsSetNameMgr
                 tmparr(I).Dispose()
             Next
         End If
-        _dicSetName.Clear()
+        SyncLock _syncSetName
+            _dicSetName.Clear()
+        End SyncLock
 
     End Sub
 End Class

@@ -313,8 +313,9 @@ Public Class clsTx192Buf
             Me.Clear()
         End If
 
-        ' Writes at the stream's Position, which findTLXP and Read192 move, so this is not always
-        ' the end of the stream.
+        ' findTLXP and Read192 move the stream's Position, so it is put back at the end first and
+        ' unread packets stay as they are.
+        _ms.Seek(0, IO.SeekOrigin.End)
         _ms.Write(b, 0, b.Length)
 
 

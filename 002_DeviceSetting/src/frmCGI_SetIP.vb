@@ -39,7 +39,7 @@ Public Class frmCGI_SetIP
         NewIPArray = txtNewIP.IPAddr.Split(New Char() {"."c})
         GateWayIPArray = txtGateWay.IPAddr.Split(New Char() {"."c})
 
-        If (Not IsNothing(GateWayIPArray) AndAlso GateWayIPArray.Length = 4) Then
+        If (Not IsNothing(GateWayIPArray) AndAlso GateWayIPArray.Length = 4 AndAlso NewIPArray.Length = 4) Then
             strGateWayAddr = String.Format("{0}.{1}.{2}.{3}", NewIPArray(0), NewIPArray(1), NewIPArray(2), GateWayIPArray(3))
             txtGateWay.IPAddr = strGateWayAddr
         End If

@@ -41,7 +41,7 @@ Public Class frmCmsList
     ''' fails. On failure, focus returns to txtIP with its text selected.
     ''' </summary>
     Private Function CheckInputOK() As Boolean
-        If txtIP.Text = "" Then
+        If txtIP.Text.Trim = "" Then
             txtIP.Focus()
             txtIP.SelectAll()
             Return False
@@ -50,9 +50,8 @@ Public Class frmCmsList
         Select Case _EditMode
             Case enumEditMode.Add
                 For Each dgvr As DataGridViewRow In dgvCMS.Rows
-                    ' Exact, case-sensitive text comparison with no trimming, unlike GetCmsIPList,
-                    ' which trims.
-                    If txtIP.Text = dgvr.Cells(0).Value Then
+                    ' Case-sensitive text comparison, trimmed as GetCmsIPList trims.
+                    If txtIP.Text.Trim = Trim(dgvr.Cells(0).Value) Then
                         txtIP.Focus()
                         txtIP.SelectAll()
                         Return False
@@ -64,7 +63,7 @@ Public Class frmCmsList
                         ' Skip the row being edited, so saving it unchanged is not treated as a
                         ' duplicate.
                         If dgvr.Index <> dgvCMS.CurrentRow.Index Then
-                            If txtIP.Text = dgvr.Cells(0).Value Then
+                            If txtIP.Text.Trim = Trim(dgvr.Cells(0).Value) Then
                                 txtIP.Focus()
                                 txtIP.SelectAll()
                                 Return False

@@ -99,12 +99,15 @@ Public Class frmConnect
         Else
             Dim p As New Process
             p.StartInfo.FileName = Application.StartupPath & "\RemoteCMS\RemoteCMSClient.exe"
-            ' Fields are passed as key=value pairs separated by ";".
-            p.StartInfo.Arguments = "ip=" & lblIP.Text.Split(":")(0) & _
+            ' Fields are passed as key=value pairs separated by ";", in one quoted argument: a
+            ' quote is escaped, and so are the backslashes before a quote or the closing quote.
+            Dim args As String = "ip=" & lblIP.Text.Split(":")(0) & _
                                     ";port=" & lblIP.Text.Split(":")(1) & _
                                     ";username=" & txtUID.Text & _
                                     ";password=" & txtPWD.Text & _
                                     ";logo=" & myLogoType.ToString
+            args = System.Text.RegularExpressions.Regex.Replace(args, "(\\*)""", "$1$1\""")
+            p.StartInfo.Arguments = """" & System.Text.RegularExpressions.Regex.Replace(args, "(\\+)$", "$1$1") & """"
             p.Start()
             p.Dispose()
             Me.Close()

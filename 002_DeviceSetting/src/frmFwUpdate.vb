@@ -221,11 +221,12 @@ Public Class frmFwUpdate
 
     ''' <summary>
     ''' Not marshalled to the UI thread. It only touches dicCamInfo, under its lock. A failed login
-    ''' drops the entry so a later tick retries.
+    ''' drops the entry and closes its connection, so a later tick retries with a new one.
     ''' </summary>
     Private Sub Dev_LOGIN_STATE(ByVal sender As ClassWebCamPlug, ByVal MacAddr As String, ByVal LoginOk As Boolean)
         If Not LoginOk Then
             DelEvnHaldler(sender)
+            sender.Dispose()
         End If
     End Sub
 
@@ -279,7 +280,7 @@ Public Class frmFwUpdate
                 End If
 
                 ' Login is sent on every socket connect, and again after each reconnect.
-                sender.LoginDevice("admin", "DEVICE_PASSWORD_PLACEHOLDER", ClassWebCamPlug.enumIsRemote.Local, ClassWebCamPlug.enum_LoginAudioVideo.DisableAudioVideo)
+                sender.LoginDevice(ClassWebCamPlug.DefaultUid, ClassWebCamPlug.DefaultPwd, ClassWebCamPlug.enumIsRemote.Local, ClassWebCamPlug.enum_LoginAudioVideo.DisableAudioVideo)
             End If
         Catch ex As Exception
         End Try
@@ -291,6 +292,7 @@ Public Class frmFwUpdate
                 Me.Invoke(New ivk_Dev_SOCK_CLOSE(AddressOf Dev_SOCK_CLOSE), New Object() {sender, MacAddr})
             Else
                 DelEvnHaldler(sender)
+                sender.Dispose()
 
                 If dicCurCamInfo.ContainsKey(sender.MacAddress) Then
                     Dim row As DataGridViewRow = dicCurCamInfo.Item(sender.MacAddress).RefRow

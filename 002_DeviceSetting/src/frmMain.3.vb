@@ -21,11 +21,11 @@ Partial Public Class frmMain
     Private Sub frmMain_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The timer is stopped while the question is shown and restarted only if closing is
         ' cancelled.
-        CloseCmsUdpMgr()
         tmrClock.Enabled = False
         Dim IsClose As Boolean = (MessageBox.Show(lblMsg2.Text, lblMsg0.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes)
         If (IsClose) Then
-            ' The broadcast socket is disposed only on a confirmed close.
+            ' The CMS relay and the broadcast socket are disposed only on a confirmed close.
+            CloseCmsUdpMgr()
             IBroadcast.Dispose() : IBroadcast = Nothing
             If (Not IsNothing(MySetNameMgr)) Then : MySetNameMgr.Dispose() : MySetNameMgr = Nothing : End If
         Else
@@ -88,9 +88,7 @@ Partial Public Class frmMain
             lblDataDNSRegister.Text = drv.SubItems(7).Text
             lblDataDomainName.Text = drv.SubItems(8).Text
             lblDataPortNumber.Text = drv.SubItems(9).Text
-            ' ReloadSec is used as the subitem index here, so changing the refresh period also
-            ' changes which column fills the subnet mask label.
-            lblDataDeafultSubMask.Text = drv.SubItems(ReloadSec).Text
+            lblDataDeafultSubMask.Text = drv.SubItems(10).Text
             ' Silver marks a device already changed, reset or repaired; all four actions stay
             ' disabled for it.
             btnModifyDevice.Enabled = IIf(drv.ForeColor.Equals(Color.Silver), False, True)
@@ -222,8 +220,7 @@ Partial Public Class frmMain
         lvwDevices.Columns(7).Text = lblCol7.Text
         lvwDevices.Columns(8).Text = lblCol8.Text
         lvwDevices.Columns(9).Text = lblCol9.Text
-        ' ReloadSec doubles as a column index, as in the selection handler.
-        lvwDevices.Columns(ReloadSec).Text = lblCol10.Text
+        lvwDevices.Columns(10).Text = lblCol10.Text
         lvwDevices.Columns(11).Text = lblCol11.Text
         lvwDevices.Columns(12).Text = lblCol12.Text
         lvwDevices.Columns(13).Text = lblCol13.Text

@@ -194,6 +194,14 @@ Public Class frmNVD
         If IsNullTxt(lblMsg3.Text, txtPort) Then
             Exit Sub
         End If
+        ' A port above 65535, or pasted text that is no number, is asked for again before any
+        ' setting is sent.
+        Dim port As UInt16
+        If Not UInt16.TryParse(txtPort.Text, port) Then
+            MsgBox(lblMsg3.Text)
+            txtPort.Focus()
+            Exit Sub
+        End If
         If IsNullTxt(lblMsg4.Text, txtUID) Then
             Exit Sub
         End If
@@ -251,9 +259,7 @@ Public Class frmNVD
         Dim i = 0
         Dim j = 0
         grps(i).MacInfo(j).IP = txtIP.Text
-        ' txtPort takes at most five digits, but values above 65535 make UInt16.Parse throw
-        ' OverflowException.
-        grps(i).MacInfo(j).Port = UInt16.Parse(txtPort.Text)
+        grps(i).MacInfo(j).Port = port
         grps(i).MacInfo(j).ID = txtUID.Text
         grps(i).MacInfo(j).Passwd = txtPWD.Text
         grps(i).MacInfo(j).CameraName = "camera"
@@ -313,7 +319,7 @@ Public Class frmNVD
                 btnUpdate.Enabled = True
                 lblFWInfo.Text = "Size: " & My.Computer.FileSystem.GetFileInfo(txtFW.Text).Length.ToString & " Bytes"
             Else
-                btnUpdate.Enabled = True
+                btnUpdate.Enabled = False
                 lblFWInfo.Text = "Size: 0 Bytes"
 
             End If
@@ -393,7 +399,7 @@ Public Class frmNVD
             Else
                 Dim l = bs.Length - fs
                 ms.Write(bs, fs, l)
-                ms.Write(New Byte(l - 1) {}, 0, l)
+                ms.Write(New Byte(180 - l - 1) {}, 0, 180 - l)
             End If
             Dim bb192() As Byte = ms.ToArray
             ' A short final packet is zero-filled up to 192 bytes.

@@ -156,9 +156,13 @@ Public Class frmSetting
 
     Private Sub Dev_LOGIN_STATE(ByVal sender As ClassWebCamPlug, ByVal MacAddr As String, ByVal LoginOk As Boolean)
         ' Device events can arrive off the UI thread, so they are re-run through Invoke before
-        ' touching controls.
+        ' touching controls. As for the other events, an Invoke that fails because the form is
+        ' closing is ignored.
         If Me.InvokeRequired Then
-            Me.Invoke(New ivkLoginState(AddressOf Dev_LOGIN_STATE), New Object() {sender, MacAddr, LoginOk})
+            Try
+                Me.Invoke(New ivkLoginState(AddressOf Dev_LOGIN_STATE), New Object() {sender, MacAddr, LoginOk})
+            Catch ex As Exception
+            End Try
         Else
             SyncLock _SyncDev
                 ' The name is requested only on a live, logged-in connection. The reply comes back
@@ -391,18 +395,18 @@ Public Class frmSetting
     End Sub
 
     Private Sub txtGateway_3_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGateway_3.LostFocus
-        If txtIP_3.Text.Trim = "" Then
-            txtIP_3.Text = "0"
+        If txtGateway_3.Text.Trim = "" Then
+            txtGateway_3.Text = "0"
         End If
     End Sub
 
     Private Sub txtGateway_3_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtGateway_3.KeyUp
-        If (Val(txtIP_3.Text) > 255) Then
-            txtIP_3.Text = "255"
-            txtIP_3.SelectAll()
-        ElseIf (Val(txtIP_3.Text) < 0) Then
-            txtIP_3.Text = "0"
-            txtIP_3.SelectAll()
+        If (Val(txtGateway_3.Text) > 255) Then
+            txtGateway_3.Text = "255"
+            txtGateway_3.SelectAll()
+        ElseIf (Val(txtGateway_3.Text) < 0) Then
+            txtGateway_3.Text = "0"
+            txtGateway_3.SelectAll()
         End If
     End Sub
 

@@ -174,6 +174,7 @@ Public Class Device
         For i As Integer = 0 To n - 1
             Names(i) = If(i = 0, f(4), f(4) & "-" & i)
         Next
+        FirmwareImages = 0 : EEPromWrites = 0
         NvdSettings.Clear()
         For Each kv As String In {"VideoType=0", "SupportSensor=True", "SensorEnabled=False", "SensorNC=False",
                                   "IsHDMI=False", "OutDeviceType=1", "SupportSpeedMode=True", "SpeedMode=0", "Groups="}
