@@ -34,7 +34,8 @@ Public Class clsDevSeting
     Private Sub MakeDicList(ByVal lvw As ListView, lvwMt As ListView)
         Dim loaded As New Dictionary(Of String, stDevicr)(dicDevList)
         ' Columns of the MAC, port, IP, gateway, timeout, mask and name.
-        Dim c() As Integer = If(TypeOf lvw.FindForm Is frmDevImport, {1, 2, 3, 4, 5, 8, 9}, {3, 2, 4, 5, 6, 10, 11})
+        Dim isImport As Boolean = TypeOf lvw.FindForm Is frmDevImport
+        Dim c() As Integer = If(isImport, {1, 2, 3, 4, 5, 8, 9}, {3, 2, 4, 5, 6, 10, 11})
 
         dicDevList.Clear()
         For ii = 0 To lvw.Items.Count - 1
@@ -51,7 +52,7 @@ Public Class clsDevSeting
                     .SubMask = lvw.Items(ii).SubItems(c(5)).Text.Trim
                     .devName = lvw.Items(ii).SubItems(c(6)).Text.Trim
                     If loaded.ContainsKey(.MAC) Then .UID = loaded(.MAC).UID : .PWD = loaded(.MAC).PWD
-                    If c(0) = 1 Then .UID = lvw.Items(ii).SubItems(6).Text.Trim : .PWD = lvw.Items(ii).SubItems(7).Text.Trim
+                    If isImport Then .UID = lvw.Items(ii).SubItems(6).Text.Trim : .PWD = lvw.Items(ii).SubItems(7).Text.Trim
 
                 End With
                 If Not dicDevList.ContainsKey(dev.MAC) Then
