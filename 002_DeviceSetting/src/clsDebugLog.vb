@@ -261,9 +261,9 @@ Public Class clsDebugLog
 				' 30-byte packet gives bytes 17..27. Below 19 bytes the length is negative,
 				' which throws and uses the fallback text.
 				Dim xLen As Integer = btyRecv.Length - 19
-				Dim TmpAlalm As String = System.BitConverter.ToString(btyRecv, 17, xLen)
+				Dim TmpAlarm As String = System.BitConverter.ToString(btyRecv, 17, xLen)
 				If REASON = &H2 Then
-					msgLog &= "*SOS, MAC:" & strMac & ", Message:" & TmpAlalm
+					msgLog &= "*SOS, MAC:" & strMac & ", Message:" & TmpAlarm
 				End If
 			Case &HFF
 				strMac = System.BitConverter.ToString(btyRecv, 7, 6).Replace("-", "")

@@ -1,7 +1,7 @@
 Imports MySocket
 Public Class clsDevSeting
     <Serializable()> _
-    Public Class stDevicr
+    Public Class stDevice
         Public Type As enumTypeID
         Public MAC As String = ""
         Public Port As Integer = 34000
@@ -23,7 +23,7 @@ Public Class clsDevSeting
     ''' <summary>
     ''' Keyed by MAC. When a MAC repeats, the first entry wins and later ones are dropped.
     ''' </summary>
-    Public dicDevList As New Dictionary(Of String, stDevicr)
+    Public dicDevList As New Dictionary(Of String, stDevice)
     Public LastDevFile As String = ""
     ''' <summary>
     ''' The first column of lvw holds "type:text", and only the number before the colon is kept.
@@ -32,7 +32,7 @@ Public Class clsDevSeting
     ''' the one it was loaded with.
     ''' </summary>
     Private Sub MakeDicList(ByVal lvw As ListView, lvwMt As ListView)
-        Dim loaded As New Dictionary(Of String, stDevicr)(dicDevList)
+        Dim loaded As New Dictionary(Of String, stDevice)(dicDevList)
         ' Columns of the MAC, port, IP, gateway, timeout, mask and name.
         Dim isImport As Boolean = TypeOf lvw.FindForm Is frmDevImport
         Dim c() As Integer = If(isImport, {1, 2, 3, 4, 5, 8, 9}, {3, 2, 4, 5, 6, 10, 11})
@@ -40,7 +40,7 @@ Public Class clsDevSeting
         dicDevList.Clear()
         For ii = 0 To lvw.Items.Count - 1
             Try
-                Dim dev As New stDevicr
+                Dim dev As New stDevice
                 With dev
                     .Type = CByte(Split(lvw.Items(ii).SubItems(0).Text.Trim, ":")(0))
                     .MAC = lvw.Items(ii).SubItems(c(0)).Text.Trim
@@ -71,7 +71,7 @@ Public Class clsDevSeting
         For ii = 0 To lvwMt.Items.Count - 1
             mac = lvwMt.Items(ii).SubItems(0).Text
             If dicDevList.ContainsKey(mac) Then
-                ' This works in place because stDevicr is a reference type.
+                ' This works in place because stDevice is a reference type.
                 Try
                     With dicDevList(mac)
                         .UniPort = CType(lvwMt.Items(ii).SubItems(1).Text, UInt16)
@@ -125,7 +125,7 @@ Public Class clsDevSeting
         ' last line, which has no MAC and is skipped.
         Dim s() As String = Split(My.Computer.FileSystem.ReadAllText(FileName), vbCrLf)
         For ii = 0 To s.Length - 1
-            Dim dev As New stDevicr
+            Dim dev As New stDevice
             ' Each line starts with "/", so the first element is empty. The d.Length = 2 check
             ' drops it, and also drops any field whose value contains "=".
             Dim dd() As String = Split(s(ii), "/")
@@ -189,7 +189,7 @@ Public Class clsDevSeting
             End Try
         End If
         Dim s As String = ""
-        For Each dev As stDevicr In dicDevList.Values
+        For Each dev As stDevice In dicDevList.Values
             With dev
                 ' Padding only lines up columns for reading. For example, "/TYPE=3" is padded
                 ' to 10 characters. Longer values are not cut.

@@ -46,7 +46,7 @@ Public Class frmDevImport
 
         Dim TempTxt As String = ""
 
-        For Each TempDev As clsDevSeting.stDevicr In frmMain.DevSeting.dicDevList.Values
+        For Each TempDev As clsDevSeting.stDevice In frmMain.DevSeting.dicDevList.Values
             With TempDev
                 ' The first column shows the type as its number and name, so a Type whose value is
                 ' 2 shows as "2:" followed by its name.
@@ -90,9 +90,9 @@ Public Class frmDevImport
         Dim TempCtrlName As String = CType(sender, Button).Name
         Select Case TempCtrlName
             Case btnWrite.Name
-                Dim TempTatPageName As String
-                TempTatPageName = CStr(Me.tpgDev.SelectedTab.Name)
-                Select Case TempTatPageName
+                Dim TempTabPageName As String
+                TempTabPageName = CStr(Me.tpgDev.SelectedTab.Name)
+                Select Case TempTabPageName
                     Case pgDev.Name
                         Dim TempItems As ListView.SelectedListViewItemCollection = lvwDevices.SelectedItems
                         If TempItems.Count > 0 Then
@@ -100,23 +100,23 @@ Public Class frmDevImport
                             pbr.Minimum = 0
                             pbr.Maximum = TempItems.Count
 
-                            Dim TempDevicr As clsDevSeting.stDevicr
+                            Dim TempDevice As clsDevSeting.stDevice
                             Dim TempStaticIP As String
                             Dim TempPort As Integer
                             For IDX As Integer = 0 To TempItems.Count - 1
                                 ' The Tag holds the device as loaded; Save changes only the row
                                 ' text, and the row itself is also passed to AddSetName.
-                                TempDevicr = CType(TempItems(IDX).Tag, clsDevSeting.stDevicr)
-                                If Not IsNothing(TempDevicr) Then
-                                    TempStaticIP = TempDevicr.StaticIP
-                                    TempPort = TempDevicr.Port
+                                TempDevice = CType(TempItems(IDX).Tag, clsDevSeting.stDevice)
+                                If Not IsNothing(TempDevice) Then
+                                    TempStaticIP = TempDevice.StaticIP
+                                    TempPort = TempDevice.Port
                                     ' When the MAC is in the current device table, that entry's IP
                                     ' and port are used in place of the saved ones.
-                                    If MySocket.dicCurDevice.ContainsKey(TempDevicr.MAC) Then
-                                        TempStaticIP = MySocket.dicCurDevice.Item(TempDevicr.MAC).IP
-                                        TempPort = MySocket.dicCurDevice.Item(TempDevicr.MAC).PORT
+                                    If MySocket.dicCurDevice.ContainsKey(TempDevice.MAC) Then
+                                        TempStaticIP = MySocket.dicCurDevice.Item(TempDevice.MAC).IP
+                                        TempPort = MySocket.dicCurDevice.Item(TempDevice.MAC).PORT
                                     End If
-                                    With TempDevicr
+                                    With TempDevice
                                         MySetNameMgr.AddSetName(.MAC, MySocket.enumTypeID.VideoServer, TempStaticIP, TempPort, 1, .devName, TempItems(IDX), chkIpLock.Checked, lvwDevices)
                                     End With
                                 End If
@@ -137,20 +137,20 @@ Public Class frmDevImport
                             pbr.Maximum = TempItems.Count
 
                             Dim TempData As MySocket.stMtcstData
-                            Dim TmepItem As ListViewItem
+                            Dim TempItem As ListViewItem
                             For IDX As Integer = 0 To TempItems.Count - 1
-                                TmepItem = TempItems(IDX)
-                                TempData.Mac = TmepItem.SubItems(0).Text
+                                TempItem = TempItems(IDX)
+                                TempData.Mac = TempItem.SubItems(0).Text
                                 ' An empty, non-numeric or out-of-range cell throws here; ports
                                 ' must fit 0 to 65535 and FPS 0 to 255.
-                                TempData.UnicastPort = CUShort(TmepItem.SubItems(1).Text)
+                                TempData.UnicastPort = CUShort(TempItem.SubItems(1).Text)
                                 ' Only "YES", in any case and with spaces trimmed, enables
                                 ' multicast; any other text disables it.
-                                TempData.Enable = CBool(IIf(TmepItem.SubItems(2).Text.Trim.ToUpper = "YES", True, False))
-                                TempData.JoinIP = TmepItem.SubItems(3).Text
-                                TempData.VideoPort = CUShort(TmepItem.SubItems(4).Text)
-                                TempData.SapName = TmepItem.SubItems(5).Text
-                                TempData.FPS = CByte(TmepItem.SubItems(6).Text)
+                                TempData.Enable = CBool(IIf(TempItem.SubItems(2).Text.Trim.ToUpper = "YES", True, False))
+                                TempData.JoinIP = TempItem.SubItems(3).Text
+                                TempData.VideoPort = CUShort(TempItem.SubItems(4).Text)
+                                TempData.SapName = TempItem.SubItems(5).Text
+                                TempData.FPS = CByte(TempItem.SubItems(6).Text)
                                 frmMain.IBroadcast.SetMtCastSetting(TempData)
                                 ' Value reaches Maximum on the last row, since Maximum is the
                                 ' selected count.
@@ -296,9 +296,9 @@ Public Class frmDevImport
 
 
     Private Sub tpgDev_Selected(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlEventArgs) Handles tpgDev.Selected
-        Dim TempTatPageName As String
-        TempTatPageName = CStr(Me.tpgDev.SelectedTab.Name)
-        Select Case TempTatPageName
+        Dim TempTabPageName As String
+        TempTabPageName = CStr(Me.tpgDev.SelectedTab.Name)
+        Select Case TempTabPageName
             Case pgDev.Name
                 btnEdit.Enabled = True
                 chkIpLock.Enabled = True

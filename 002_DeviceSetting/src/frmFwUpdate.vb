@@ -6,7 +6,7 @@ Public Class frmFwUpdate
     ''' </summary>
     Private dicCurCamInfo As New Dictionary(Of String, stCamInfo)
     ''' <summary>
-    ''' Locked on every access because DelEvnHaldler removes entries from device event threads. An
+    ''' Locked on every access because DelEvnHandler removes entries from device event threads. An
     ''' entry exists only while its connection is live, so a missing MAC means CheckAllConnect will
     ''' reconnect it.
     ''' </summary>
@@ -160,7 +160,7 @@ Public Class frmFwUpdate
                     If Not (dicCamInfo.ContainsKey(.Mac)) Then
                         newCam = New ClassWebCamPlug
                         newCam.MacAddress = .Mac
-                        AddEvnHaldler(newCam)
+                        AddEvnHandler(newCam)
                         dicCamInfo.Add(.Mac, newCam)
                     End If
                 End SyncLock
@@ -173,7 +173,7 @@ Public Class frmFwUpdate
     End Sub
 
     Private Sub CloseAllDevice()
-        ' The dictionary is copied because DelEvnHaldler removes from it, which would break a
+        ' The dictionary is copied because DelEvnHandler removes from it, which would break a
         ' direct enumeration.
         Dim arrCam() As ClassWebCamPlug = Nothing
         SyncLock dicCamInfo
@@ -187,14 +187,14 @@ Public Class frmFwUpdate
             For Each itemDev As ClassWebCamPlug In arrCam
                 ' Handlers come off before Dispose so no event reaches the form from a disposed
                 ' device.
-                DelEvnHaldler(itemDev)
+                DelEvnHandler(itemDev)
                 itemDev.Dispose()
             Next
         End If
         dicCamInfo.Clear()
     End Sub
 
-    Private Sub AddEvnHaldler(ByVal newDev As ClassWebCamPlug)
+    Private Sub AddEvnHandler(ByVal newDev As ClassWebCamPlug)
         AddHandler newDev.LOGIN_STATE, AddressOf Dev_LOGIN_STATE
         AddHandler newDev.CameraNameAck, AddressOf Dev_CameraNameAck
         AddHandler newDev.SOCK_CONNECT, AddressOf Dev_SOCK_CONNECT
@@ -203,7 +203,7 @@ Public Class frmFwUpdate
         AddHandler newDev.EvnCurFwIndex, AddressOf Dev_EvnCurFwIndex
     End Sub
 
-    Private Sub DelEvnHaldler(ByVal Dev As ClassWebCamPlug)
+    Private Sub DelEvnHandler(ByVal Dev As ClassWebCamPlug)
         RemoveHandler Dev.LOGIN_STATE, AddressOf Dev_LOGIN_STATE
         RemoveHandler Dev.CameraNameAck, AddressOf Dev_CameraNameAck
         RemoveHandler Dev.SOCK_CONNECT, AddressOf Dev_SOCK_CONNECT
@@ -225,7 +225,7 @@ Public Class frmFwUpdate
     ''' </summary>
     Private Sub Dev_LOGIN_STATE(ByVal sender As ClassWebCamPlug, ByVal MacAddr As String, ByVal LoginOk As Boolean)
         If Not LoginOk Then
-            DelEvnHaldler(sender)
+            DelEvnHandler(sender)
             sender.Dispose()
         End If
     End Sub
@@ -291,7 +291,7 @@ Public Class frmFwUpdate
             If Me.InvokeRequired Then
                 Me.Invoke(New ivk_Dev_SOCK_CLOSE(AddressOf Dev_SOCK_CLOSE), New Object() {sender, MacAddr})
             Else
-                DelEvnHaldler(sender)
+                DelEvnHandler(sender)
                 sender.Dispose()
 
                 If dicCurCamInfo.ContainsKey(sender.MacAddress) Then
@@ -512,7 +512,7 @@ Public Class frmFwUpdate
     Private Sub tmrUI_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrUI.Tick
     End Sub
 
-    Private Sub tmrCheckCoeenct_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrCheckConnect.Tick
+    Private Sub tmrCheckConnect_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrCheckConnect.Tick
         CheckAllConnect()
     End Sub
 

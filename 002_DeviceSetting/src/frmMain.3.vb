@@ -199,7 +199,7 @@ Partial Public Class frmMain
     ''' Counts per device type are keyed by the enum name; the first device of a type creates its
     ''' row with "1".
     ''' </summary>
-    Private Sub AddDevicCount(ByVal tType As MySocket.enumTypeID)
+    Private Sub AddDeviceCount(ByVal tType As MySocket.enumTypeID)
         If (lvwDevCount.Items.ContainsKey(tType.ToString)) Then
             Dim Lv As ListViewItem = lvwDevCount.Items.Item(tType.ToString)
             Lv.SubItems(1).Text = (Val(Lv.SubItems(1).Text) + 1).ToString
@@ -235,7 +235,7 @@ Partial Public Class frmMain
         lvwMtcst.Columns(5).Text = lblMsg13.Text
         lvwMtcst.Columns(6).Text = lblMsg14.Text
 
-        ' Tag True means the detail columns are collapsed, matching the text Button1_Click sets.
+        ' Tag True means the detail columns are collapsed, matching the text btnExpansion_Click sets.
         btnExpansion.Text = IIf(btnExpansion.Tag, lblMsg4.Text, lblMsg5.Text)
         colType.Text = lblMsg6.Text
         colCount.Text = lblMsg7.Text
@@ -340,7 +340,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub frmFwUpdate_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblTitle.MouseDown, tlpLogo.MouseDown, picLogo.MouseDown
+    Private Sub lblTitle_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblTitle.MouseDown, tlpLogo.MouseDown, picLogo.MouseDown
         Me.OffsetPoint = sender.PointToScreen(New Point(e.X - Me.Left, e.Y - Me.Top))
     End Sub
 
@@ -348,7 +348,7 @@ Partial Public Class frmMain
     ''' Dragging with the left button on the title, logo panel or logo moves the form with the
     ''' cursor.
     ''' </summary>
-    Private Sub frmFwUpdate_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblTitle.MouseMove, tlpLogo.MouseMove, picLogo.MouseMove
+    Private Sub lblTitle_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblTitle.MouseMove, tlpLogo.MouseMove, picLogo.MouseMove
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Dim curPos As Point = sender.PointToScreen(New Point(e.X, e.Y))
             curPos.Offset(OffsetPoint.X * -1, (OffsetPoint.Y + SystemInformation.BorderSize.Height) * -1)
@@ -368,7 +368,7 @@ Partial Public Class frmMain
     ''' The Tag flips each call: True means collapsed (text lblMsg4), otherwise expanded. Collapsing
     ''' saves widths first, so restore only makes sense after one collapse.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExpansion.Click
+    Private Sub btnExpansion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExpansion.Click
         If (IsEnterprise) Then Exit Sub
 
         ' This column stays visible in the collapsed view; all others from 4 to CLM_HD_NUM get
@@ -440,17 +440,17 @@ Partial Public Class frmMain
         MySetNameMgr.START()
     End Sub
 
-    Private _UpdateUiOk As Boolean = False
+    Private _IsUpdatingUI As Boolean = False
 
-    Private Sub tmpUpdateUI_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmpUpdateUI.Tick
+    Private Sub tmrUpdateUI_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrUpdateUI.Tick
         ' UI refresh is suspended while the firmware update window is open.
         If (IsNothing(_FwUpdate)) Then UpdateUI()
     End Sub
 
     Private Sub UpdateUI()
         ' Guards against a nested tick starting a second pass while one is still running.
-        If (_UpdateUiOk = False) Then
-            _UpdateUiOk = True
+        If (_IsUpdatingUI = False) Then
+            _IsUpdatingUI = True
             Dim colDev() As MySocket.clsNewDevice = Nothing
             ' Devices are copied under the lock so the dictionary is held only for the copy, not
             ' for the list view work.
@@ -511,7 +511,7 @@ Partial Public Class frmMain
                 If (Not lblLockCount.Text = LockCnt.ToString) Then lblLockCount.Text = LockCnt.ToString
             End If
 
-            _UpdateUiOk = False
+            _IsUpdatingUI = False
         End If
     End Sub
 End Class

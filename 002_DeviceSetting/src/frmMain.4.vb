@@ -75,7 +75,7 @@ Partial Public Class frmMain
                     .SubItems.Add(dev.FwVer)
                     .SubItems.Add(dev.ResponseCount)
                     .SubItems.Add(dev.Baudrate)
-                    AddDevicCount(dev.TypeID)
+                    AddDeviceCount(dev.TypeID)
                 End With
             End With
         Else

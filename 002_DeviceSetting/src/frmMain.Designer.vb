@@ -136,7 +136,7 @@ Partial Public Class frmMain
         Me.colFps = New System.Windows.Forms.ColumnHeader
         Me.btnExpansion = New System.Windows.Forms.Button
         Me.btnSetNameToMac = New System.Windows.Forms.Button
-        Me.tmpUpdateUI = New System.Windows.Forms.Timer(Me.components)
+        Me.tmrUpdateUI = New System.Windows.Forms.Timer(Me.components)
         Me.gbLang.SuspendLayout()
         Me.tlpBg0.SuspendLayout()
         Me.tlpBg1.SuspendLayout()
@@ -1729,10 +1729,10 @@ Partial Public Class frmMain
         Me.btnSetNameToMac.UseVisualStyleBackColor = True
         Me.btnSetNameToMac.Visible = False
         '
-        'tmpUpdateUI
+        'tmrUpdateUI
         '
-        Me.tmpUpdateUI.Enabled = True
-        Me.tmpUpdateUI.Interval = 5000
+        Me.tmrUpdateUI.Enabled = True
+        Me.tmrUpdateUI.Interval = 5000
         '
         'frmMain
         '

@@ -64,7 +64,7 @@ Partial Public Class frmMain
     Friend WithEvents btnSetNameToMac As System.Windows.Forms.Button
 
     Friend WithEvents btnCMS As System.Windows.Forms.Button
-    Friend WithEvents tmpUpdateUI As System.Windows.Forms.Timer
+    Friend WithEvents tmrUpdateUI As System.Windows.Forms.Timer
     ''' <summary>
     ''' Uses the project's own list view type rather than the stock one, so the designer must keep
     ''' creating this type.

@@ -265,12 +265,12 @@ Public Class frmSetting
     Private Function checkKeyInIP() As Boolean
         Dim txtIP As TextBox
         Dim txtGateway As TextBox
-        Dim txtSubMark As TextBox
+        Dim txtSubMask As TextBox
         For i As Integer = 0 To 3
             ' Boxes are looked up by name, just as in CheckEnterprise.
             txtIP = pnlLock.Controls("txtIP_" + Trim(i))
             txtGateway = pnlLock.Controls("txtGateway_" + Trim(i))
-            txtSubMark = pnlLock.Controls("txtSubMask_" + Trim(i))
+            txtSubMask = pnlLock.Controls("txtSubMask_" + Trim(i))
             ' The first failing box gets focus and has its text selected, so the user lands on the
             ' field to correct.
             If txtIP.Text.Trim = "" OrElse Val(txtIP.Text.Trim) > 255 Then
@@ -283,10 +283,10 @@ Public Class frmSetting
                 txtGateway.Focus()
                 txtGateway.SelectAll()
                 Return False
-            ElseIf txtSubMark.Text.Trim = "" OrElse Val(txtSubMark.Text.Trim) > 255 Then
+            ElseIf txtSubMask.Text.Trim = "" OrElse Val(txtSubMask.Text.Trim) > 255 Then
                 '-- 輸入錯誤
-                txtSubMark.Focus()
-                txtSubMark.SelectAll()
+                txtSubMask.Focus()
+                txtSubMask.SelectAll()
                 Return False
             End If
 
@@ -322,52 +322,52 @@ Public Class frmSetting
 
         ' Every octet has already been checked to be 255 or less, so these Byte conversions cannot
         ' overflow.
-        Dim SubMarkbyte_0 As Byte = Val(txtSubMask_0.Text.Trim)
-        Dim SubMarkbyte_1 As Byte = Val(txtSubMask_1.Text.Trim)
-        Dim SubMarkbyte_2 As Byte = Val(txtSubMask_2.Text.Trim)
-        Dim SubMarkbyte_3 As Byte = Val(txtSubMask_3.Text.Trim)
+        Dim SubMaskbyte_0 As Byte = Val(txtSubMask_0.Text.Trim)
+        Dim SubMaskbyte_1 As Byte = Val(txtSubMask_1.Text.Trim)
+        Dim SubMaskbyte_2 As Byte = Val(txtSubMask_2.Text.Trim)
+        Dim SubMaskbyte_3 As Byte = Val(txtSubMask_3.Text.Trim)
 
-        If SubMarkbyte_3 > SubMarkbyte_2 Then
+        If SubMaskbyte_3 > SubMaskbyte_2 Then
             txtSubMask_3.Focus()
             txtSubMask_3.SelectAll()
             Return False
-        ElseIf SubMarkbyte_2 > SubMarkbyte_1 Then
+        ElseIf SubMaskbyte_2 > SubMaskbyte_1 Then
             txtSubMask_2.Focus()
             txtSubMask_2.SelectAll()
             Return False
-        ElseIf SubMarkbyte_1 > SubMarkbyte_0 Then
+        ElseIf SubMaskbyte_1 > SubMaskbyte_0 Then
             txtSubMask_1.Focus()
             txtSubMask_1.SelectAll()
             Return False
-        ElseIf SubMarkbyte_3 <= SubMarkbyte_2 AndAlso SubMarkbyte_3 <> 0 AndAlso SubMarkbyte_2 <> 255 Then
-            If SubMarkbyte_3 <> 0 Then
+        ElseIf SubMaskbyte_3 <= SubMaskbyte_2 AndAlso SubMaskbyte_3 <> 0 AndAlso SubMaskbyte_2 <> 255 Then
+            If SubMaskbyte_3 <> 0 Then
                 txtSubMask_3.Focus()
                 txtSubMask_3.SelectAll()
                 Return False
             End If
-            If SubMarkbyte_2 <> 255 Then
+            If SubMaskbyte_2 <> 255 Then
                 txtSubMask_2.Focus()
                 txtSubMask_2.SelectAll()
                 Return False
             End If
-        ElseIf SubMarkbyte_2 <= SubMarkbyte_1 AndAlso SubMarkbyte_2 <> 0 AndAlso SubMarkbyte_1 <> 255 Then
-            If SubMarkbyte_2 <> 0 Then
+        ElseIf SubMaskbyte_2 <= SubMaskbyte_1 AndAlso SubMaskbyte_2 <> 0 AndAlso SubMaskbyte_1 <> 255 Then
+            If SubMaskbyte_2 <> 0 Then
                 txtSubMask_2.Focus()
                 txtSubMask_2.SelectAll()
                 Return False
             End If
-            If SubMarkbyte_1 <> 255 Then
+            If SubMaskbyte_1 <> 255 Then
                 txtSubMask_1.Focus()
                 txtSubMask_1.SelectAll()
                 Return False
             End If
-        ElseIf SubMarkbyte_1 <= SubMarkbyte_0 AndAlso SubMarkbyte_1 <> 0 AndAlso SubMarkbyte_0 <> 255 Then
-            If SubMarkbyte_1 <> 0 Then
+        ElseIf SubMaskbyte_1 <= SubMaskbyte_0 AndAlso SubMaskbyte_1 <> 0 AndAlso SubMaskbyte_0 <> 255 Then
+            If SubMaskbyte_1 <> 0 Then
                 txtSubMask_1.Focus()
                 txtSubMask_1.SelectAll()
                 Return False
             End If
-            If SubMarkbyte_0 <> 255 Then
+            If SubMaskbyte_0 <> 255 Then
                 txtSubMask_0.Focus()
                 txtSubMask_0.SelectAll()
                 Return False
@@ -459,15 +459,15 @@ Public Class frmSetting
         If Val(txtNewPort.Text) > 65535 Then
             txtNewPort.Text = "65535"
         End If
-        Dim strGateway As String = txtIP_0.Text.Trim + "." + txtIP_1.Text.Trim + "." + txtIP_2.Text.Trim + "." + txtIP_3.Text.Trim
-        Dim strIP As String = txtGateway_0.Text.Trim + "." + txtGateway_1.Text.Trim + "." + txtGateway_2.Text.Trim + "." + txtGateway_3.Text.Trim
+        Dim strIP As String = txtIP_0.Text.Trim + "." + txtIP_1.Text.Trim + "." + txtIP_2.Text.Trim + "." + txtIP_3.Text.Trim
+        Dim strGateway As String = txtGateway_0.Text.Trim + "." + txtGateway_1.Text.Trim + "." + txtGateway_2.Text.Trim + "." + txtGateway_3.Text.Trim
         Dim strSubMask As String = txtSubMask_0.Text.Trim + "." + txtSubMask_1.Text.Trim + "." + txtSubMask_2.Text.Trim + "." + txtSubMask_3.Text.Trim
 
         ' The Web CGI button shares this handler. It passes the same strings to its own dialog,
         ' marks the list modified only on OK, and returns before any broadcast command is sent.
         If sender.Equals(btnCGI_IpSet) = True Then
             Dim dlg As New frmCGI_SetIP
-            If dlg.ShowDialog(lblDataIP.Text, rdoDHCP.Checked, strGateway, strSubMask, strIP) = Windows.Forms.DialogResult.OK Then
+            If dlg.ShowDialog(lblDataIP.Text, rdoDHCP.Checked, strIP, strSubMask, strGateway) = Windows.Forms.DialogResult.OK Then
                 frmMain.IsModify = True
                 Me.Close()
             End If
@@ -483,10 +483,10 @@ Public Class frmSetting
         ' The DHCP path only sets the device. The static path also locks it, passing 0 where the
         ' DHCP path passes 30.
         If rdoDHCP.Checked = True Then
-            frmMain.IBroadcast.SetDevice(lblDataMAC.Text, strGateway, txtNewPort.Text.Trim, 30, strIP)
+            frmMain.IBroadcast.SetDevice(lblDataMAC.Text, strIP, txtNewPort.Text.Trim, 30, strGateway)
         Else
-            frmMain.IBroadcast.LockDevice(lblDataMAC.Text, strGateway, txtNewPort.Text.Trim, 0, strIP, MySocket.enumLockFunc.Enable)
-            frmMain.IBroadcast.SetDevice(lblDataMAC.Text, strGateway, txtNewPort.Text.Trim, 0, strIP)
+            frmMain.IBroadcast.LockDevice(lblDataMAC.Text, strIP, txtNewPort.Text.Trim, 0, strGateway, MySocket.enumLockFunc.Enable)
+            frmMain.IBroadcast.SetDevice(lblDataMAC.Text, strIP, txtNewPort.Text.Trim, 0, strGateway)
         End If
 
         Me.Close()
