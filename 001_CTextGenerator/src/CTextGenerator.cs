@@ -48,7 +48,7 @@ namespace CTextGenerator
         /// </summary>
         public static byte[] GetStringData(OutputSize sz, string s)
         {
-            var _font = fonts[(byte)sz];
+            var font = fonts[(byte)sz];
             if (s.Length == 0)
             {
                 return null;
@@ -58,8 +58,8 @@ namespace CTextGenerator
 
             for (int i = 0; i < s.Length; i++)
             {
-                var data = GetWordData(_font, sz, s.Substring(i, 1));
-                if (!data.Equals(null) && data.Length > 0)
+                var data = GetWordData(font, sz, s.Substring(i, 1));
+                if (data != null && data.Length > 0)
                 {
                     bytes.AddRange(data);
                 }
@@ -78,7 +78,7 @@ namespace CTextGenerator
         /// </summary>
         public static byte[] GetSpcStringData(OutputSize sz, string s)
         {
-            var _font = b_fonts[(byte)sz];
+            var font = b_fonts[(byte)sz];
             if (s.Length == 0)
             {
                 return null;
@@ -88,8 +88,8 @@ namespace CTextGenerator
 
             for (int i = 0; i < s.Length; i++)
             {
-                var data = GetSpcWordData(_font, sz, s.Substring(i, 1));
-                if (!data.Equals(null) && data.Length > 0)
+                var data = GetSpcWordData(font, sz, s.Substring(i, 1));
+                if (data != null && data.Length > 0)
                 {
                     bytes.AddRange(data);
                 }
@@ -103,16 +103,16 @@ namespace CTextGenerator
             return null;
         }
 
-        private static byte[] GetSpcWordData(Font _font, OutputSize osz, string s)
+        private static byte[] GetSpcWordData(Font font, OutputSize osz, string s)
         {
             var size = sizes[(byte)osz];
             Bitmap bmp = new Bitmap(size.Width, size.Height, PixelFormat.Format24bppRgb);
             Graphics gph = Graphics.FromImage(bmp);
-            SizeF strsz = gph.MeasureString(s, _font, size.Width, StringFormat.GenericTypographic);
+            SizeF strsz = gph.MeasureString(s, font, size.Width, StringFormat.GenericTypographic);
             gph.Clear(Color.Black);
             // The glyph is centred in the cell from its measured size, so each character is
             // positioned on its own rather than by a shared baseline.
-            gph.DrawString(s, _font, Brushes.White, new PointF((size.Width - strsz.Width) / 2, (size.Height - strsz.Height) / 2), StringFormat.GenericTypographic);
+            gph.DrawString(s, font, Brushes.White, new PointF((size.Width - strsz.Width) / 2, (size.Height - strsz.Height) / 2), StringFormat.GenericTypographic);
             gph.Dispose();
 
             var rect = new Rectangle(new Point(0, 0), new Size(size.Width, size.Height));
@@ -133,11 +133,11 @@ namespace CTextGenerator
                     int pxVal = px * 3 + 1; //Green only
                     // Two pixels per byte: even pixels use the high nibble, odd pixels the low
                     // nibble. Nibble value 1 marks stroke and 2 marks outline.
-                    var mul8 = px % 2;
-                    var byteOffs = (int)(Math.Floor((double)(px / 2)));
+                    var parity = px % 2;
+                    var byteOffs = px / 2;
                     if (Marshal.ReadByte(bmpData.Scan0, pxVal) != 0)
                     {
-                        if (mul8 == 0)
+                        if (parity == 0)
                         {
                             // Sets the high nibble to 1 and keeps the low nibble, so stroke
                             // replaces any outline already written there.
@@ -164,9 +164,9 @@ namespace CTextGenerator
                                 }
 
                                 int px2 = (k + size.Width * l);
-                                var mul8_2 = px2 % 2;
-                                var byteOffs2 = (int)(Math.Floor((double)(px2 / 2)));
-                                if (mul8_2 == 1)
+                                var parity2 = px2 % 2;
+                                var byteOffs2 = px2 / 2;
+                                if (parity2 == 1)
                                 {
                                     // Only empty nibbles get outline, so stroke pixels are never
                                     // downgraded.
@@ -215,14 +215,14 @@ namespace CTextGenerator
             return data;
         }
 
-        private static byte[] GetWordData(Font _font, OutputSize osz, string s)
+        private static byte[] GetWordData(Font font, OutputSize osz, string s)
         {
             var size = sizes[(byte)osz];
             Bitmap bmp = new Bitmap(size.Width, size.Height, PixelFormat.Format24bppRgb);
             Graphics gph = Graphics.FromImage(bmp);
-            SizeF strsz = gph.MeasureString(s, _font, size.Width, StringFormat.GenericTypographic);
+            SizeF strsz = gph.MeasureString(s, font, size.Width, StringFormat.GenericTypographic);
             gph.Clear(Color.Black);
-            gph.DrawString(s, _font, Brushes.White, new PointF((size.Width - strsz.Width) / 2, (size.Height - strsz.Height) / 2), StringFormat.GenericTypographic);
+            gph.DrawString(s, font, Brushes.White, new PointF((size.Width - strsz.Width) / 2, (size.Height - strsz.Height) / 2), StringFormat.GenericTypographic);
             gph.Dispose();
 
             List<byte> bytes = new List<byte>();

@@ -203,10 +203,10 @@ Public Class clsDevSeting
                 s &= ("/GATEWAY=" & .Gateway).PadRight(25, " "c)
                 s &= ("/SUBMASK=" & .SubMask).PadRight(25, " "c)
                 s &= ("/NAME=" & .devName).PadRight(25, " "c)
-                s &= ("/UNIPORT=" & CStr(CType(.UniPort, UInt32))).PadRight(15, " "c)
+                s &= ("/UNIPORT=" & CStr(.UniPort)).PadRight(15, " "c)
                 s &= ("/ENABLE=" & .Enable).PadRight(15, " "c)
                 s &= ("/JOINIP=" & .JoinIP).PadRight(20, " "c)
-                s &= ("/VDOPORT=" & CStr(CType(.VdoPort, UInt32))).PadRight(15, " "c)
+                s &= ("/VDOPORT=" & CStr(.VdoPort)).PadRight(15, " "c)
                 s &= ("/SAPNAME=" & .SapName).PadRight(25, " "c)
                 s &= "/FPS=" & CStr(.FPS) & vbCrLf
             End With

@@ -91,7 +91,7 @@ Public Class frmDevImport
         Select Case TempCtrlName
             Case btnWrite.Name
                 Dim TempTabPageName As String
-                TempTabPageName = CStr(Me.tpgDev.SelectedTab.Name)
+                TempTabPageName = Me.tpgDev.SelectedTab.Name
                 Select Case TempTabPageName
                     Case pgDev.Name
                         Dim TempItems As ListView.SelectedListViewItemCollection = lvwDevices.SelectedItems
@@ -146,7 +146,7 @@ Public Class frmDevImport
                                 TempData.UnicastPort = CUShort(TempItem.SubItems(1).Text)
                                 ' Only "YES", in any case and with spaces trimmed, enables
                                 ' multicast; any other text disables it.
-                                TempData.Enable = CBool(IIf(TempItem.SubItems(2).Text.Trim.ToUpper = "YES", True, False))
+                                TempData.Enable = TempItem.SubItems(2).Text.Trim.ToUpper = "YES"
                                 TempData.JoinIP = TempItem.SubItems(3).Text
                                 TempData.VideoPort = CUShort(TempItem.SubItems(4).Text)
                                 TempData.SapName = TempItem.SubItems(5).Text
@@ -297,7 +297,7 @@ Public Class frmDevImport
 
     Private Sub tpgDev_Selected(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlEventArgs) Handles tpgDev.Selected
         Dim TempTabPageName As String
-        TempTabPageName = CStr(Me.tpgDev.SelectedTab.Name)
+        TempTabPageName = Me.tpgDev.SelectedTab.Name
         Select Case TempTabPageName
             Case pgDev.Name
                 btnEdit.Enabled = True

@@ -1,8 +1,6 @@
 Imports System.Threading
 Imports System.Net.Sockets
 
-Imports IppTableXml
-
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 

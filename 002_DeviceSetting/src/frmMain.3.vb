@@ -78,20 +78,20 @@ Partial Public Class frmMain
     Private Sub lvwDevices_ItemSelectionChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.ListViewItemSelectionChangedEventArgs) Handles lvwDevices.ItemSelectionChanged
         If e.IsSelected Then
             Dim drv As ListViewItem = e.Item
-            lblDataType.Text = drv.SubItems(0).Text
-            lblDataIP.Text = drv.SubItems(1).Text
-            lblDataPort.Text = drv.SubItems(2).Text
-            lblDataMAC.Text = drv.SubItems(3).Text
-            lblDataStaticIP.Text = drv.SubItems(4).Text
-            lblDataDeafultGateway.Text = drv.SubItems(5).Text
-            lblDataDhcpTimeout.Text = drv.SubItems(6).Text
-            lblDataDNSRegister.Text = drv.SubItems(7).Text
-            lblDataDomainName.Text = drv.SubItems(8).Text
-            lblDataPortNumber.Text = drv.SubItems(9).Text
-            lblDataDeafultSubMask.Text = drv.SubItems(10).Text
+            lblDataType.Text = drv.SubItems(enumCoh.Type).Text
+            lblDataIP.Text = drv.SubItems(enumCoh.IP).Text
+            lblDataPort.Text = drv.SubItems(enumCoh.Port).Text
+            lblDataMAC.Text = drv.SubItems(enumCoh.Mac).Text
+            lblDataStaticIP.Text = drv.SubItems(enumCoh.StaticIP).Text
+            lblDataDeafultGateway.Text = drv.SubItems(enumCoh.DefGeteWay).Text
+            lblDataDhcpTimeout.Text = drv.SubItems(enumCoh.DhcpTimeOut).Text
+            lblDataDNSRegister.Text = drv.SubItems(enumCoh.DNS).Text
+            lblDataDomainName.Text = drv.SubItems(enumCoh.WanDoman).Text
+            lblDataPortNumber.Text = drv.SubItems(enumCoh.WanPort).Text
+            lblDataDeafultSubMask.Text = drv.SubItems(enumCoh.SubMask).Text
             ' Silver marks a device already changed, reset or repaired; all four actions stay
             ' disabled for it.
-            btnModifyDevice.Enabled = IIf(drv.ForeColor.Equals(Color.Silver), False, True)
+            btnModifyDevice.Enabled = Not drv.ForeColor.Equals(Color.Silver)
             btnConnect.Enabled = btnModifyDevice.Enabled
             btnReset.Enabled = btnModifyDevice.Enabled
             btnFix.Enabled = btnModifyDevice.Enabled
@@ -116,7 +116,7 @@ Partial Public Class frmMain
         btnReset.Enabled = False
         If (MessageBox.Show(lblMsg3.Text, lblMsg0.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes) Then
             For Each drv As ListViewItem In drvCollection
-                Dim strMac As String = drv.SubItems(3).Text
+                Dim strMac As String = drv.SubItems(enumCoh.Mac).Text
                 ' Rows with an empty MAC are skipped; each reset row turns silver.
                 If strMac <> "" Then IBroadcast.DeviceReset(strMac) : drv.ForeColor = Color.Silver
             Next
@@ -304,7 +304,7 @@ Partial Public Class frmMain
         If (IsModify) Then
             ' Every selected row is greyed, not only the one shown in the labels.
             For Each MyDrv As ListViewItem In lvwDevices.SelectedItems
-                Dim strMac As String = MyDrv.SubItems(3).Text
+                Dim strMac As String = MyDrv.SubItems(enumCoh.Mac).Text
                 SetDrvColor(strMac)
             Next
         End If
@@ -396,10 +396,7 @@ Partial Public Class frmMain
 
         btnExpansion.Enabled = True
     End Sub
-    ''' <summary>
-    ''' The array holds indexes 0 to 14, so CLM_HD_NUM must not exceed 14.
-    ''' </summary>
-    Private m_ColumnHeaderWidth(0 To 14) As Integer
+    Private m_ColumnHeaderWidth(0 To CLM_HD_NUM) As Integer
 
     Private Sub ColumnHeaderWidth_Save(ByVal IsSave As Boolean)
         Dim i As Integer

@@ -3,10 +3,6 @@ Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
     Public Delegate Sub OnCompleteReceivedCallback()
-#Region "  Windows  "
-#Region "  Device list  "
-#End Region
-#End Region
 #Region " System variables "
     ''' <summary>
     ''' Member values match the device list's column positions: Type (0) is the row text, and each
@@ -84,32 +80,32 @@ Partial Public Class frmMain
                 Dim ComLvwItem As ListViewItem = lvwDevices.Items(dev.Mac)
                 Dim FgChanged As Boolean = False
 
-                If ComLvwItem.SubItems(1).Text <> dev.IP Then
-                    ComLvwItem.SubItems(1).Text = dev.IP
+                If ComLvwItem.SubItems(enumCoh.IP).Text <> dev.IP Then
+                    ComLvwItem.SubItems(enumCoh.IP).Text = dev.IP
                     FgChanged = True
                 End If
-                If ComLvwItem.SubItems(2).Text <> dev.PORT Then
-                    ComLvwItem.SubItems(2).Text = dev.PORT
+                If ComLvwItem.SubItems(enumCoh.Port).Text <> dev.PORT Then
+                    ComLvwItem.SubItems(enumCoh.Port).Text = dev.PORT
                     FgChanged = True
                 End If
-                If ComLvwItem.SubItems(4).Text <> dev.StaticIP Then
-                    ComLvwItem.SubItems(4).Text = dev.StaticIP
+                If ComLvwItem.SubItems(enumCoh.StaticIP).Text <> dev.StaticIP Then
+                    ComLvwItem.SubItems(enumCoh.StaticIP).Text = dev.StaticIP
                     FgChanged = True
                 End If
-                If ComLvwItem.SubItems(5).Text <> dev.StaticGateway Then
-                    ComLvwItem.SubItems(5).Text = dev.StaticGateway
+                If ComLvwItem.SubItems(enumCoh.DefGeteWay).Text <> dev.StaticGateway Then
+                    ComLvwItem.SubItems(enumCoh.DefGeteWay).Text = dev.StaticGateway
                     FgChanged = True
                 End If
-                If ComLvwItem.SubItems(6).Text <> dev.DhcpTimeOut Then
-                    ComLvwItem.SubItems(6).Text = dev.DhcpTimeOut
+                If ComLvwItem.SubItems(enumCoh.DhcpTimeOut).Text <> dev.DhcpTimeOut Then
+                    ComLvwItem.SubItems(enumCoh.DhcpTimeOut).Text = dev.DhcpTimeOut
                     FgChanged = True
                 End If
-                If ComLvwItem.SubItems(7).Text <> IIf(dev.DnsReg, "YES", "NO") Then
-                    ComLvwItem.SubItems(7).Text = IIf(dev.DnsReg, "YES", "NO")
+                If ComLvwItem.SubItems(enumCoh.DNS).Text <> IIf(dev.DnsReg, "YES", "NO") Then
+                    ComLvwItem.SubItems(enumCoh.DNS).Text = IIf(dev.DnsReg, "YES", "NO")
                     FgChanged = True
                 End If
-                If ComLvwItem.SubItems(9).Text <> 34000 + Split(dev.IP, ".")(3) Then
-                    ComLvwItem.SubItems(9).Text = 34000 + Split(dev.IP, ".")(3)
+                If ComLvwItem.SubItems(enumCoh.WanPort).Text <> 34000 + Split(dev.IP, ".")(3) Then
+                    ComLvwItem.SubItems(enumCoh.WanPort).Text = 34000 + Split(dev.IP, ".")(3)
                     FgChanged = True
                 End If
                 If ComLvwItem.SubItems(CLM_HD_NUM).Text <> dev.ResponseCount.ToString Then
@@ -141,9 +137,7 @@ Partial Public Class frmMain
     Private Sub UpdateSubMask(ByRef dev As clsNewDevice)
         If lvwDevices.Items.ContainsKey(dev.Mac) Then
             Dim ComLvwItem As ListViewItem = lvwDevices.Items(dev.Mac)
-            ' ReloadSec is 10, which is the SubMask column, so changing ReloadSec moves this
-            ' write.
-            If ComLvwItem.SubItems(ReloadSec).Text <> dev.SubMask Then ComLvwItem.SubItems(ReloadSec).Text = dev.SubMask
+            If ComLvwItem.SubItems(enumCoh.SubMask).Text <> dev.SubMask Then ComLvwItem.SubItems(enumCoh.SubMask).Text = dev.SubMask
         End If
     End Sub
     Private Sub UpdateBaudrate(ByRef dev As clsNewDevice)
@@ -155,9 +149,9 @@ Partial Public Class frmMain
     Private Sub UpdateNameInfo(ByRef dev As clsNewDevice)
         If lvwDevices.Items.ContainsKey(dev.Mac) Then
             Dim ComLvwItem As ListViewItem = lvwDevices.Items(dev.Mac)
-            If ComLvwItem.SubItems(11).Text <> dev.devName(0) Then ComLvwItem.SubItems(11).Text = dev.devName(0)
-            If ComLvwItem.SubItems(12).Text <> dev.MappinNo(0) Then ComLvwItem.SubItems(12).Text = dev.MappinNo(0)
-            If ComLvwItem.SubItems(13).Text <> dev.FwVer Then ComLvwItem.SubItems(13).Text = dev.FwVer
+            If ComLvwItem.SubItems(enumCoh.DevName).Text <> dev.devName(0) Then ComLvwItem.SubItems(enumCoh.DevName).Text = dev.devName(0)
+            If ComLvwItem.SubItems(enumCoh.MappingNo).Text <> dev.MappinNo(0) Then ComLvwItem.SubItems(enumCoh.MappingNo).Text = dev.MappinNo(0)
+            If ComLvwItem.SubItems(enumCoh.FwVer).Text <> dev.FwVer Then ComLvwItem.SubItems(enumCoh.FwVer).Text = dev.FwVer
         End If
     End Sub
     Private Sub UpdateMtcstSet(ByRef dev As clsNewDevice)
@@ -165,13 +159,13 @@ Partial Public Class frmMain
         ' Unlike the device list, a missing multicast row is created here.
         If lvwMtcst.Items.ContainsKey(dev.MtcstSet.Mac) Then
             With lvwMtcst.Items(dev.MtcstSet.Mac)
-                If .SubItems(1).Text <> dev.MtcstSet.UnicastPort Then .SubItems(1).Text = dev.MtcstSet.UnicastPort
+                If .SubItems(enumMtcst.UniPort).Text <> dev.MtcstSet.UnicastPort Then .SubItems(enumMtcst.UniPort).Text = dev.MtcstSet.UnicastPort
                 Enable = IIf(dev.MtcstSet.Enable, "Yes", "No")
-                If .SubItems(2).Text <> Enable Then .SubItems(2).Text = Enable
-                If .SubItems(3).Text <> dev.MtcstSet.JoinIP Then .SubItems(3).Text = dev.MtcstSet.JoinIP
-                If .SubItems(4).Text <> dev.MtcstSet.VideoPort Then .SubItems(4).Text = dev.MtcstSet.VideoPort
-                If .SubItems(5).Text <> dev.MtcstSet.SapName Then .SubItems(5).Text = dev.MtcstSet.SapName
-                If .SubItems(6).Text <> dev.MtcstSet.FPS Then .SubItems(6).Text = dev.MtcstSet.FPS
+                If .SubItems(enumMtcst.Enable).Text <> Enable Then .SubItems(enumMtcst.Enable).Text = Enable
+                If .SubItems(enumMtcst.JoinIP).Text <> dev.MtcstSet.JoinIP Then .SubItems(enumMtcst.JoinIP).Text = dev.MtcstSet.JoinIP
+                If .SubItems(enumMtcst.VdoPort).Text <> dev.MtcstSet.VideoPort Then .SubItems(enumMtcst.VdoPort).Text = dev.MtcstSet.VideoPort
+                If .SubItems(enumMtcst.SapName).Text <> dev.MtcstSet.SapName Then .SubItems(enumMtcst.SapName).Text = dev.MtcstSet.SapName
+                If .SubItems(enumMtcst.FPS).Text <> dev.MtcstSet.FPS Then .SubItems(enumMtcst.FPS).Text = dev.MtcstSet.FPS
             End With
         Else
             With lvwMtcst.Items.Add(dev.MtcstSet.Mac)
@@ -194,7 +188,7 @@ Partial Public Class frmMain
             ' Rebuilds the whole type text each time so counts are never appended twice, e.g.
             ' "3:Cam (2,1)".
             typeNum &= " (" & dev.TcpCount & "," & dev.TcpImageCount & ")"
-            lvwDevices.Items(dev.Mac).SubItems(0).Text = typeNum
+            lvwDevices.Items(dev.Mac).SubItems(enumCoh.Type).Text = typeNum
         End If
     End Sub
 

@@ -495,7 +495,7 @@ Public Class frmSetting
     Private Sub btnDNSRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDNSRegister.Click
         frmMain.IsModify = True
         ' Index 0 is "YES".
-        frmMain.IBroadcast.SetDNSRegister(IIf(cbxDNSRegister.SelectedIndex = 0, True, False), lblDataMAC.Text.Trim)
+        frmMain.IBroadcast.SetDNSRegister(cbxDNSRegister.SelectedIndex = 0, lblDataMAC.Text.Trim)
         Me.Close()
     End Sub
 
