@@ -356,8 +356,8 @@ Public Class frmFwUpdate
                     Dim row As DataGridViewRow = dicCurCamInfo.Item(sender.MacAddress).RefRow
                     ' The division is done in floating point, then rounded by CInt. For example,
                     ' index 37 of 150 packs gives 24.67, which shows as "25 %".
-                    Dim tmpPtr As Integer = CInt(CurFwIndex / CurFw.lstFwVer.Count * 100)
-                    Dim FlagStr As String = tmpPtr.ToString() + " %"
+                    Dim percent As Integer = CInt(CurFwIndex / CurFw.lstFwVer.Count * 100)
+                    Dim FlagStr As String = percent.ToString() + " %"
                     If row.Cells(enumCoh.Pbr).Value <> FlagStr Then
                         row.Cells(enumCoh.Pbr).Value = FlagStr
                     End If
@@ -417,16 +417,16 @@ Public Class frmFwUpdate
     Private Sub btnUpdate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
         If txtFwPath.Text = "" Then
         Else
-            Dim lstCheckdMac As List(Of DataGridViewRow) = GetCheckedMacList()
-            If lstCheckdMac.Count > 0 Then
+            Dim lstCheckedMac As List(Of DataGridViewRow) = GetCheckedMacList()
+            If lstCheckedMac.Count > 0 Then
                 ' The image is packed once for all devices. If that fails, nothing is sent.
                 If CurFw.MakeFwPacks(txtFwPath.Text) = False Then Exit Sub
 
-                For iCh As Integer = 0 To lstCheckdMac.Count - 1
+                For iCh As Integer = 0 To lstCheckedMac.Count - 1
                     Dim newCam As ClassWebCamPlug = Nothing
                     SyncLock dicCamInfo
-                        If dicCamInfo.ContainsKey(lstCheckdMac(iCh).Cells(enumCoh.Mac).Value) Then
-                            newCam = dicCamInfo(lstCheckdMac(iCh).Cells(enumCoh.Mac).Value)
+                        If dicCamInfo.ContainsKey(lstCheckedMac(iCh).Cells(enumCoh.Mac).Value) Then
+                            newCam = dicCamInfo(lstCheckedMac(iCh).Cells(enumCoh.Mac).Value)
                         End If
                     End SyncLock
 
@@ -459,14 +459,14 @@ Public Class frmFwUpdate
         msg += "3. NCAM8 OV7725 : 4.5.8.64t34_r4984_?????_16mf_128m" + vbCrLf
 
         If MsgBox(msg, MsgBoxStyle.YesNo, "EEProm Initialize") = MsgBoxResult.Yes Then
-            Dim lstCheckdMac As List(Of DataGridViewRow) = GetCheckedMacList()
-            If lstCheckdMac.Count > 0 Then
+            Dim lstCheckedMac As List(Of DataGridViewRow) = GetCheckedMacList()
+            If lstCheckedMac.Count > 0 Then
                 Dim ok As Integer = 0
 
-                For iCh As Integer = 0 To lstCheckdMac.Count - 1
+                For iCh As Integer = 0 To lstCheckedMac.Count - 1
                     SyncLock dicCamInfo
-                        If dicCamInfo.ContainsKey(lstCheckdMac(iCh).Cells(enumCoh.Mac).Value) Then
-                            Dim item As ClassWebCamPlug = dicCamInfo(lstCheckdMac(iCh).Cells(enumCoh.Mac).Value)
+                        If dicCamInfo.ContainsKey(lstCheckedMac(iCh).Cells(enumCoh.Mac).Value) Then
+                            Dim item As ClassWebCamPlug = dicCamInfo(lstCheckedMac(iCh).Cells(enumCoh.Mac).Value)
                             If item.GetFwVer <> "" AndAlso item.GetFwVer.Length >= 18 Then
                                 Dim tmp As String = item.GetFwVer.Substring(0, 18)
                                 ' Devices with any other prefix are left untouched and get no
@@ -475,7 +475,7 @@ Public Class frmFwUpdate
                                     Case "4.3.0.63t34_r4984_"
                                         item.SetEE(ClassWebCamPlug.enumEEProm.EEPromInit, NCAM1_13M_Init)
                                         item.SetEE(ClassWebCamPlug.enumEEProm.EEPromUserDefConfig, NCAM1_13M_UsrDef)
-                                        lstCheckdMac(iCh).Cells(enumCoh.Pbr).Value = "Init OK"
+                                        lstCheckedMac(iCh).Cells(enumCoh.Pbr).Value = "Init OK"
                                         ' The count covers devices whose prefix matched and whose
                                         ' tables were sent.
                                         ok = ok + 1
@@ -483,13 +483,13 @@ Public Class frmFwUpdate
                                     Case "4.6.1.63t34_r4984_"
                                         item.SetEE(ClassWebCamPlug.enumEEProm.EEPromInit, NCAM1_TW9910_Init)
                                         item.SetEE(ClassWebCamPlug.enumEEProm.EEPromUserDefConfig, NCAM1_TW9910_UsrDef)
-                                        lstCheckdMac(iCh).Cells(enumCoh.Pbr).Value = "Init OK"
+                                        lstCheckedMac(iCh).Cells(enumCoh.Pbr).Value = "Init OK"
                                         ok = ok + 1
 
                                     Case "4.5.8.64t34_r4984_"
                                         item.SetEE(ClassWebCamPlug.enumEEProm.EEPromInit, NCAM1_OV7725_Init)
                                         item.SetEE(ClassWebCamPlug.enumEEProm.EEPromUserDefConfig, NCAM1_OV7725_UsrDef)
-                                        lstCheckdMac(iCh).Cells(enumCoh.Pbr).Value = "Init OK"
+                                        lstCheckedMac(iCh).Cells(enumCoh.Pbr).Value = "Init OK"
                                         ok = ok + 1
                                 End Select
                             End If

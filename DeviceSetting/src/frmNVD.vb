@@ -114,13 +114,12 @@ Public Class frmNVD
                 ' Only the first address of the first group is shown. The fields stay empty when
                 ' Groups or its MacInfo is Nothing.
                 If Not IsNothing(.Groups) AndAlso Not IsNothing(.Groups(0).MacInfo) Then
-                    Dim grps() As clsNVD.stGroup = .Groups
-                    Dim j As Integer = 0
-                    Dim k As Integer = 0
-                    IP = grps(j).MacInfo(k).IP
-                    PortStr = grps(j).MacInfo(k).Port.ToString
-                    ID = grps(j).MacInfo(k).ID
-                    Password = grps(j).MacInfo(k).Passwd
+                    With .Groups(0).MacInfo(0)
+                        IP = .IP
+                        PortStr = .Port.ToString
+                        ID = .ID
+                        Password = .Passwd
+                    End With
                 End If
             End SyncLock
         End With
