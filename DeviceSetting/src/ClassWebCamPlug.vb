@@ -115,12 +115,7 @@ Public Class ClassWebCamPlug
     End Sub
 
     Public Sub SetCamName(ByVal ch As Integer, ByVal name As String)
-        Dim bName() As Byte = Text.Encoding.UTF8.GetBytes(name)
-        Dim b(5 + bName.Length) As Byte
-        b(0) = enumDesc.Set_CameraName
-        b(5) = CByte(ch)
-        Array.Copy(bName, 0, b, 6, bName.Length)
-        Send(b)
+        SendWithParam(enumDesc.Set_CameraName, CByte(ch), Text.Encoding.UTF8.GetBytes(name))
     End Sub
 
     ''' <summary>
@@ -131,11 +126,7 @@ Public Class ClassWebCamPlug
     End Sub
 
     Public Sub SetEE(ByVal kind As enumEEProm, ByVal data() As Byte)
-        Dim b(5 + data.Length) As Byte
-        b(0) = Desc_SetEEProm
-        b(5) = kind
-        Array.Copy(data, 0, b, 6, data.Length)
-        Send(b)
+        SendWithParam(Desc_SetEEProm, kind, data)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -269,12 +269,7 @@ Public Class clsNVD
     End Sub
 
     Private Sub SendSettingOp(ByVal op As Byte, ByVal lines As String)
-        Dim body() As Byte = Text.Encoding.UTF8.GetBytes(lines)
-        Dim b(5 + body.Length) As Byte
-        b(0) = enumDesc.Cms_Setting
-        b(5) = op
-        Array.Copy(body, 0, b, 6, body.Length)
-        Send(b)
+        SendWithParam(enumDesc.Cms_Setting, op, Text.Encoding.UTF8.GetBytes(lines))
     End Sub
 #End Region
 

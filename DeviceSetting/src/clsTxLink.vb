@@ -68,6 +68,15 @@ Public MustInherit Class clsTxLink
         SendPacks(clsTx192Buf.Create192Pack(clsTx192Buf.enumStrmIndex.Ch_0_0, bData))
     End Sub
 
+    ''' <summary>Sends a command whose data is one parameter byte followed by body.</summary>
+    Protected Sub SendWithParam(ByVal desc As Byte, ByVal param As Byte, ByVal body() As Byte)
+        Dim b(5 + body.Length) As Byte
+        b(0) = desc
+        b(5) = param
+        Array.Copy(body, 0, b, 6, body.Length)
+        Send(b)
+    End Sub
+
     Protected Sub SendPacks(ByVal packs As List(Of Byte()))
         SyncLock _sync
             Dim s As NetworkStream = _stream
